@@ -1,0 +1,56 @@
+Partial Class Form2
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents GroupBox3 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents txtof As System.Windows.Forms.TextBox
+    Friend WithEvents txtpesdir As System.Windows.Forms.TextBox
+    Friend WithEvents cmdof As System.Windows.Forms.Button
+    Friend WithEvents cmdpesdir As System.Windows.Forms.Button
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents AboutToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents lstboots As System.Windows.Forms.ListBox
+    Friend WithEvents lblnummap As System.Windows.Forms.Label
+    Friend WithEvents txtmapview As System.Windows.Forms.RichTextBox
+    Friend WithEvents ToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents FacesPackToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PackWithMaptxtToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents HairPackToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PackWithMaptxtToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents BootsPackToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PackWithMaptxtToolStripMenuItem2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator4 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents BootsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents BootsToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents lstfaces As System.Windows.Forms.ListBox
+    Friend WithEvents lstplayerscache As System.Windows.Forms.ListBox
+    Friend WithEvents FacesFilesOnlyToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents FacesToolStripMenuItem2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents FilesOnlyToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MaptxtOnlyToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents txthairt As System.Windows.Forms.TextBox
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents lsthair As System.Windows.Forms.ListBox
+    Friend WithEvents Tabstad As System.Windows.Forms.TabPage
+    Friend WithEvents cmdchangestad As System.Windows.Forms.Button
+    Friend WithEvents cmdstadx As System.Windows.Forms.Button
+    Friend WithEvents lstteams As System.Windows.Forms.ListBox
+    Friend WithEvents cmbcatteam As System.Windows.Forms.ComboBox
+    Friend WithEvents txtsearchteam As System.Windows.Forms.TextBox
+    Friend WithEvents lblteamname As System.Windows.Forms.Label
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents txtstadcity As System.Windows.Forms.TextBox
+    Friend WithEvents txtstadcap As System.Windows.Forms.TextBox
+    Friend WithEvents txtstadbuilt As System.Windows.Forms.TextBox
+    Friend WithEvents PicStad As System.Windows.Forms.PictureBox
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents frmstadinfo As System.Windows.Forms.GroupBox
+    Friend WithEvents txtstadium As System.Windows.Forms.TextBox
+    Friend WithEvents PackWithoutMaptxtToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PackWithoutMaptxtToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PackWithoutMaptxtToolStripMenuItem2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents GroupBox4 As System.Windows.Forms.GroupBox
+    Friend WithEvents cmdbootsset As System.Windows.Forms.Button
+    Friend WithEvents cmdfaceset As System.Windows.Forms.Button
+End Class
