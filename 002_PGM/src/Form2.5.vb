@@ -153,6 +153,33 @@ errormsg:
         viewplayer()
     End Sub
 
+    ''' <summary>
+    ''' Shows the selected player and his face, hair and boots entries, or "#None". The hair
+    ''' transparency is shown with its handler detached, so viewing changes no map entry.
+    ''' </summary>
+    Public Sub viewplayer()
+        If lstplayers.SelectedIndex = -1 Then Exit Sub
+        Dim pid As Long = CType(lstplayers.SelectedItem, item).id
+        lblpinfo1.Text = pid & ", " & CType(lstplayers.SelectedItem, item).name
+        lblpinfo2.Text = GetPlayerNationality(pid)
+        lblpinfo3.Text = getplayerteamname(pid)
+        RemoveHandler txthairt.TextChanged, AddressOf txthairt_TextChanged
+        txthairt.Text = ""
+        For index As Integer = 0 To 2
+            selection(index) = "#None"
+            For Each entry As item In lstmap(index).Items
+                If entry.id = pid Then
+                    selection(index) = entry.name
+                    ' A t of -1 is the opaque 255 that map.txt stores as no third field.
+                    If index = 1 Then txthairt.Text = If(entry.t = -1, 255, entry.t)
+                    Exit For
+                End If
+            Next
+            txt(index).Text = selection(index)
+        Next
+        AddHandler txthairt.TextChanged, AddressOf txthairt_TextChanged
+    End Sub
+
     Sub enabletabsave(ByVal index)
         ' Strip any "*" before adding one, so the tab title never carries more than one marker.
         tab.TabPages.Item(index).Text = Replace(tab.TabPages.Item(index).Text, "*", "") & "*"

@@ -1,7 +1,7 @@
 Imports VB = Microsoft.VisualBasic
 Imports System
 Imports System.IO
-Imports Interop.Scripting
+Imports Scripting
 
 Partial Public Class Form2
     Inherits System.Windows.Forms.Form

@@ -73,14 +73,14 @@ Public Class Importnomap
                 ' A file whose texture was read but belongs to the other category is skipped
                 ' without a prompt. Only files with no texture (cat empty) reach the radio
                 ' options, and with rdignore they are dropped.
-                If targetfolder.Item(index).ToLower = cat.ToLower Then
+                If targetfolder(index).ToLower = cat.ToLower Then
                     lstfiles.Items.Add(New packfile(FileIO.FileSystem.GetFileInfo(f).Name, Replace(FileIO.FileSystem.GetFileInfo(f).FullName, packpath & "\", ""), f))
                 Else
                     If cat = "" Then
                         If rdevery.Checked = True Then lstfiles.Items.Add(New packfile(FileIO.FileSystem.GetFileInfo(f).Name, Replace(FileIO.FileSystem.GetFileInfo(f).FullName, packpath & "\", ""), f))
 
                         If rdprompt.Checked = True Then
-                            If MsgBox(f & vbCrLf & "does not seem to be a valid " & targetfolder.Item(index) & " file" & vbCrLf & "Add it to list anyway?", MsgBoxStyle.Critical + MsgBoxStyle.YesNo + MsgBoxStyle.Question, "Invalid file") = MsgBoxResult.Yes Then lstfiles.Items.Add(New packfile(FileIO.FileSystem.GetFileInfo(f).Name, Replace(FileIO.FileSystem.GetFileInfo(f).FullName, packpath & "\", ""), f))
+                            If MsgBox(f & vbCrLf & "does not seem to be a valid " & targetfolder(index) & " file" & vbCrLf & "Add it to list anyway?", MsgBoxStyle.Critical + MsgBoxStyle.YesNo + MsgBoxStyle.Question, "Invalid file") = MsgBoxResult.Yes Then lstfiles.Items.Add(New packfile(FileIO.FileSystem.GetFileInfo(f).Name, Replace(FileIO.FileSystem.GetFileInfo(f).FullName, packpath & "\", ""), f))
                         End If
                     End If
 
@@ -113,11 +113,11 @@ Public Class Importnomap
                 Else
                     cat = ""
                 End If
-                If targetfolder.Item(index).ToLower = cat.ToLower Or rdevery.Checked = True Then
+                If targetfolder(index).ToLower = cat.ToLower Or rdevery.Checked = True Then
                     lstfiles.Items.Add(New packfile(FileIO.FileSystem.GetFileInfo(f).Name, Replace(FileIO.FileSystem.GetFileInfo(f).FullName, packpath & "\", ""), f))
                 Else
                     If rdprompt.Checked = True Then
-                        If MsgBox(f & vbCrLf & "does not seem to be a valid " & targetfolder.Item(index) & " file" & vbCrLf & "Add it to list anyway?", MsgBoxStyle.Critical + MsgBoxStyle.YesNo + MsgBoxStyle.Question, "Invalid file") = MsgBoxResult.Yes Then lstfiles.Items.Add(New packfile(FileIO.FileSystem.GetFileInfo(f).Name, Replace(FileIO.FileSystem.GetFileInfo(f).FullName, packpath & "\", ""), f))
+                        If MsgBox(f & vbCrLf & "does not seem to be a valid " & targetfolder(index) & " file" & vbCrLf & "Add it to list anyway?", MsgBoxStyle.Critical + MsgBoxStyle.YesNo + MsgBoxStyle.Question, "Invalid file") = MsgBoxResult.Yes Then lstfiles.Items.Add(New packfile(FileIO.FileSystem.GetFileInfo(f).Name, Replace(FileIO.FileSystem.GetFileInfo(f).FullName, packpath & "\", ""), f))
                     End If
                 End If
             End If
@@ -144,7 +144,7 @@ Public Class Importnomap
 
         ' packpath is cleared first, so the SelectedIndexChanged this raises does not read a pack.
         cmbtarget.SelectedIndex = index
-        Me.Text = "Import " & targetfolder.Item(index) & " pack"
+        Me.Text = "Import " & targetfolder(index) & " pack"
         ' The slow player scan runs from the timer so the form can appear first.
         Timer1.Start()
     End Sub
@@ -271,8 +271,8 @@ Public Class Importnomap
 
         ' gdbpath "D:\gdb\", target "Faces" and spath "A\x.bin" give nfolder "D:\gdb\Faces\A\" and
         ' nfile "D:\gdb\Faces\A\x.bin".
-        nfolder = gdbpath & targetfolder.Item(index) & "\" & Replace(fi.spath, fi.name, "")
-        nfile = gdbpath & targetfolder.Item(index) & "\" & fi.spath
+        nfolder = gdbpath & targetfolder(index) & "\" & Replace(fi.spath, fi.name, "")
+        nfile = gdbpath & targetfolder(index) & "\" & fi.spath
         Call MakeSureDirectoryPathExists(nfolder)
 
         ' When the box is checked, the existing file is replaced without asking.
@@ -287,18 +287,18 @@ Public Class Importnomap
 
         Dim r As Long
         ' The file is already copied here, so answering No keeps the copy but changes no entry.
-        For r = 0 To lstmap.Item(index).Items.Count - 1
-            If DirectCast(lstmap.Item(index).Items(r), Form2.item).id = pi.id Then
+        For r = 0 To lstmap(index).Items.Count - 1
+            If DirectCast(lstmap(index).Items(r), Form2.item).id = pi.id Then
                 If chkoverwrite.Checked = False Then
-                    If MsgBox("Player " & pi.ToString & " already has the map.txt entry" & vbCrLf & """" & lstmap.Item(index).Items(r).ToString & """" & vbCrLf & vbCrLf & "Overwrite it?", MsgBoxStyle.Information + MsgBoxStyle.YesNo, "Confirm map.txt overwrite") = MsgBoxResult.No Then Return False
+                    If MsgBox("Player " & pi.ToString & " already has the map.txt entry" & vbCrLf & """" & lstmap(index).Items(r).ToString & """" & vbCrLf & vbCrLf & "Overwrite it?", MsgBoxStyle.Information + MsgBoxStyle.YesNo, "Confirm map.txt overwrite") = MsgBoxResult.No Then Return False
                 End If
                 ' Exit For right after RemoveAt, since removal shifts the later indices.
-                lstmap.Item(index).Items.RemoveAt(r)
+                lstmap(index).Items.RemoveAt(r)
                 Exit For
             End If
         Next
         ' The entry name is nfile relative to the target folder, which equals spath.
-        lstmap.Item(index).Items.Add(New Form2.item(pi.id, Replace(nfile, gdbpath & targetfolder.Item(index) & "\", ""), getplayerteamid(pi.id, True), -1))
+        lstmap(index).Items.Add(New Form2.item(pi.id, Replace(nfile, gdbpath & targetfolder(index) & "\", ""), getplayerteamid(pi.id, True), -1))
 
         Return True
 
@@ -341,13 +341,13 @@ fin: Return False
         lblpackpname.Text = pi.id & ", " & GetPlayerName(pi.id)
         lblpackfname.Text = GetTeamName(pi.tid)
         Dim i As Long
-        For i = 0 To lstmap.Item(index).Items.Count - 1
+        For i = 0 To lstmap(index).Items.Count - 1
 
-            If DirectCast(lstplayers.SelectedItem, Form2.item).id = DirectCast(lstmap.Item(index).Items(i), Form2.item).id Then
+            If DirectCast(lstplayers.SelectedItem, Form2.item).id = DirectCast(lstmap(index).Items(i), Form2.item).id Then
 
-                lblmaptxt.Text = """" & DirectCast(lstmap.Item(index).Items(i), Form2.item).name & """"
+                lblmaptxt.Text = """" & DirectCast(lstmap(index).Items(i), Form2.item).name & """"
 
-                ExtractFaceTexture(gdbpath & targetfolder.Item(index) & "\" & DirectCast(lstmap.Item(index).Items(i), Form2.item).name, My.Application.Info.DirectoryPath & "\bin\temp2.bmp")
+                ExtractFaceTexture(gdbpath & targetfolder(index) & "\" & DirectCast(lstmap(index).Items(i), Form2.item).name, My.Application.Info.DirectoryPath & "\bin\temp2.bmp")
                 If System.IO.File.Exists(My.Application.Info.DirectoryPath & "\bin\temp2.bmp") = True Then PictureBox2.Load(My.Application.Info.DirectoryPath & "\bin\temp2.bmp")
                 Exit For
             End If
@@ -378,7 +378,7 @@ fin: Return False
                 If My.Settings.bootsdir <> "" Then .SelectedPath = My.Settings.bootsdir
             End If
             .ShowNewFolderButton = False
-            .Description = "Choose your " & targetfolder.Item(index) & " pack"
+            .Description = "Choose your " & targetfolder(index) & " pack"
             result = .ShowDialog()
             If Len(.SelectedPath) <> 0 Then
                 packpath = .SelectedPath

@@ -2,6 +2,7 @@ Module common
     Public Declare Function MakeSureDirectoryPathExists Lib "imagehlp.dll" (ByVal lpPath As String) As Long
     Public num(2) As Long, lstmap(2) As ListBox, targetfolder(4) As String, pesdir As String, gdbpath As String, txt(2) As TextBox, lstteam(204) As ListBox, ofdir As String, saveneeded As Boolean
     Public teamlist As New SortedList()
+    Public Const quotes As String = """"
     Public Function getnamemap(ByVal str_Renamed As Object) As Object
         Dim value As Object = Split(str_Renamed, ",")
         If InStr(value(1), "#") Then
