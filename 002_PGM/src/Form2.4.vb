@@ -278,7 +278,7 @@ Partial Public Class Form2
                 fsostream.Close()
                 fsostream = Nothing
             End If
-            stadlist.Add(Replace(d, gdbpath & "stadiums\", ""), New stadinfo(built, capacity, city))
+            stadlist.Add(IO.Path.GetFileName(d), New stadinfo(built, capacity, city))
 
         Next
     End Sub

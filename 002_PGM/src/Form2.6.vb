@@ -298,7 +298,7 @@ err:
     End Sub
 
     Private Sub ExitToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExitToolStripMenuItem.Click
-        End
+        Close()
     End Sub
 #End Region
 

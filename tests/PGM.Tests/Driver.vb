@@ -70,6 +70,8 @@ Public Module Driver
         My.Computer.FileSystem.CopyDirectory(Path.Combine(root, "stubs", "game"), Game)
         OnUI(Sub()
                  If Global.PGM.My.MyProject.Forms.m_Form2 IsNot Nothing Then Main.Dispose()
+                 ' A new process starts with no game path.
+                 Global.PGM.common.pesdir = Nothing
                  Answers.Clear()
                  Messages.Clear()
                  OnForm = Nothing
