@@ -300,10 +300,10 @@ errormsg:
         ' If the image cannot be loaded, the picture box keeps its previous image.
         On Error Resume Next
         If txtboots.Text = "#None" Then
-            PictureBox1.Load(My.Application.Info.DirectoryPath & "\bin\noboots.gif")
+            PictureBox1.Load((My.Application.Info.DirectoryPath & "\bin\noboots.gif").Replace("\", IO.Path.DirectorySeparatorChar))
         Else
             ' The text box holds a path relative to the boots folder.
-            PictureBox1.Load(gdbpath & "boots\" & txtboots.Text)
+            PictureBox1.Load((gdbpath & "Boots\" & txtboots.Text).Replace("\", IO.Path.DirectorySeparatorChar))
         End If
     End Sub
 

@@ -91,6 +91,9 @@ Public Class frmSearch
             ProgressBar1.Value = 0
             Form2.tab.SelectedIndex = 0
             Form2.tabplayer.Show()
+            ' The result is set before Dispose so that the modal loop ends as on a button, and the
+            ' main window is enabled again (under Mono as well).
+            Me.DialogResult = System.Windows.Forms.DialogResult.OK
             Me.Dispose()
         End If
     End Sub

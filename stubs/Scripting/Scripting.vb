@@ -30,7 +30,7 @@ Namespace Scripting
         Public Function CreateTextFile(ByVal FileName As String, Optional ByVal Overwrite As Boolean = True, Optional ByVal Unicode As Boolean = False) As TextStream
             If File.Exists(FileName) AndAlso Not Overwrite Then Throw New IOException("File already exists: " & FileName)
             Dim enc As Encoding = If(Unicode, Encoding.Unicode, Encoding.Default)
-            File.WriteAllBytes(FileName, enc.GetPreamble())
+            File.WriteAllBytes(FileName, If(Unicode, enc.GetPreamble(), New Byte() {}))
             Return New TextStream(FileName, enc, False)
         End Function
 
@@ -73,7 +73,10 @@ Namespace Scripting
         End Function
 
         Public Sub Write(ByVal Text As String)
-            File.AppendAllText(fileName, Text, enc)
+            Dim bytes As Byte() = enc.GetBytes(Text)
+            Using stream As New FileStream(fileName, FileMode.Append, FileAccess.Write, FileShare.ReadWrite)
+                stream.Write(bytes, 0, bytes.Length)
+            End Using
         End Sub
 
         Public Sub WriteLine(Optional ByVal Text As String = "")
