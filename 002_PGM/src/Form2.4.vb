@@ -138,8 +138,8 @@ Partial Public Class Form2
         targetfolder(0) = "Faces"
         targetfolder(1) = "Hair"
         targetfolder(2) = "Boots"
-        targetfolder(3) = "Stadiums"
-        targetfolder(4) = "Balls"
+        targetfolder(3) = "stadiums"
+        targetfolder(4) = "balls"
 
         txt(0) = txtface
         txt(1) = txthair

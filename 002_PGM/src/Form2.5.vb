@@ -323,7 +323,7 @@ errormsg:
         If System.IO.Directory.Exists(gdbpath & targetfolder(index) & "_tobedeleted\") Then System.IO.Directory.Delete(gdbpath & targetfolder(index) & "_tobedeleted", True)
         ' Move the whole folder aside, then rebuild it from map.txt and copy back only the files
         ' that map entries name. Anything left in the _tobedeleted folder is deleted with it.
-        FileIO.FileSystem.RenameDirectory(gdbpath & targetfolder(index), targetfolder(index) & "_tobedeleted")
+        FileIO.FileSystem.RenameDirectory((gdbpath & targetfolder(index)).Replace("\", IO.Path.DirectorySeparatorChar), targetfolder(index) & "_tobedeleted")
         System.IO.Directory.CreateDirectory(gdbpath & targetfolder(index))
         File.Copy(gdbpath & targetfolder(index) & "_tobedeleted\map.txt", gdbpath & targetfolder(index) & "\map.txt")
         lblprogress.Text = "Cleaning up " & targetfolder(index) & " folder"
@@ -354,7 +354,7 @@ errorclean:
         ' Try to rename the moved folder back to its own name. If that also fails, cleanup2
         ' reports the files as lost.
         On Error GoTo cleanup2
-        If System.IO.Directory.Exists(gdbpath & targetfolder(index) & "_tobedeleted\") Then FileIO.FileSystem.RenameDirectory(gdbpath & targetfolder(index) & "_tobedeleted\", targetfolder(index))
+        If System.IO.Directory.Exists(gdbpath & targetfolder(index) & "_tobedeleted\") Then FileIO.FileSystem.RenameDirectory((gdbpath & targetfolder(index) & "_tobedeleted").Replace("\", IO.Path.DirectorySeparatorChar), targetfolder(index))
         MsgBox("An error occurred with the " & targetfolder(index) & " folder" & vbCrLf & "Cleanup aborted", MsgBoxStyle.Critical, "An error occured")
         Exit Sub
 cleanup2:

@@ -161,7 +161,7 @@ err:
     Public Sub loadmap()
         ' Opens for reading with create set to False, so a missing map.txt raises an error. The
         ' file is read as ASCII.
-        fsostream = fso.OpenTextFile(gdbpath & cmbmapview.SelectedItem & "\map.txt", Scripting.IOMode.ForReading, False, Scripting.Tristate.TristateFalse)
+        fsostream = fso.OpenTextFile(gdbpath & targetfolder(cmbmapview.SelectedIndex) & "\map.txt", Scripting.IOMode.ForReading, False, Scripting.Tristate.TristateFalse)
         txtmapview.Text = fsostream.ReadAll()
         fsostream.Close()
         fsostream = Nothing

@@ -61,13 +61,14 @@ Public Module Driver
     End Sub
 
     ''' <summary>Copies the stand-in install to a new folder and starts the program on it.</summary>
-    Public Sub StartProgram()
+    Public Sub StartProgram(Optional ByVal prepare As Action = Nothing)
         Dim root As String = AppDomain.CurrentDomain.BaseDirectory
         Do Until Directory.Exists(Path.Combine(root, "stubs", "game"))
             root = Path.GetDirectoryName(root.TrimEnd("/"c))
         Loop
         Game = Path.Combine(Path.GetTempPath(), "pgm-" & Guid.NewGuid().ToString("N"))
         My.Computer.FileSystem.CopyDirectory(Path.Combine(root, "stubs", "game"), Game)
+        If prepare IsNot Nothing Then prepare()
         OnUI(Sub()
                  If Global.PGM.My.MyProject.Forms.m_Form2 IsNot Nothing Then Main.Dispose()
                  ' A new process starts with no game path.
@@ -87,6 +88,18 @@ Public Module Driver
             Return Path.Combine(Game, "kitserver", "GDB")
         End Get
     End Property
+
+    ''' <summary>Writes a file under the GDB folder, making its folders.</summary>
+    Public Sub Put(ByVal relative As String, ByVal text As String)
+        Dim full As String = Path.Combine(Gdb, relative)
+        Directory.CreateDirectory(Path.GetDirectoryName(full))
+        File.WriteAllText(full, text)
+    End Sub
+
+    ''' <summary>The entry lines of a file under the GDB folder, without blanks and comments.</summary>
+    Public Function Lines(ByVal relative As String) As String()
+        Return File.ReadAllLines(Path.Combine(Gdb, relative)).Where(Function(l) l <> "" AndAlso Not l.StartsWith("#")).ToArray()
+    End Function
 
     ''' <summary>Calls one of the program's private members, as its handler would.</summary>
     Public Function CallPrivate(ByVal target As Object, ByVal name As String, ByVal ParamArray args As Object()) As Object
