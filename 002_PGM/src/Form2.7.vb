@@ -323,9 +323,9 @@ Partial Public Class Form2
 
         For Each dir2 In Directory.GetDirectories(dir)
             For i As Long = 0 To 6
-                ' Stripping dir & "\" leaves only the subfolder name when dir has no trailing
-                ' backslash. All seven folders must exist, and extra folders are ignored.
-                If Replace(dir2, dir & "\", "") = dirlist(i) Then
+                ' The subfolder's own name is compared. All seven folders must exist, and extra
+                ' folders are ignored.
+                If IO.Path.GetFileName(dir2) = dirlist(i) Then
                     dirte(i) = True
                 End If
             Next
@@ -440,7 +440,7 @@ Partial Public Class Form2
         txtstadcap.Text = ""
         txtstadcity.Text = ""
         frmstadinfo.Enabled = False
-        PicStad.Load(My.Application.Info.DirectoryPath & "\bin\no_stad.gif")
+        PicStad.Load((My.Application.Info.DirectoryPath & "\bin\no_stad.gif").Replace("\", IO.Path.DirectorySeparatorChar))
         If txtstadium.Text = "#None" Then
             Exit Sub
         End If
@@ -458,10 +458,10 @@ Partial Public Class Form2
         ' preview.png takes precedence over preview.bmp. If neither exists, no_stad.gif stays
         ' loaded.
         If File.Exists(gdbpath & "stadiums\" & selectedstadium & "\preview.png") Then
-            PicStad.Load(gdbpath & "stadiums\" & selectedstadium & "\preview.png")
+            PicStad.Load((gdbpath & "stadiums\" & selectedstadium & "\preview.png").Replace("\", IO.Path.DirectorySeparatorChar))
         Else
             If System.IO.File.Exists(gdbpath & "stadiums\" & selectedstadium & "\preview.bmp") Then
-                PicStad.Load(gdbpath & "stadiums\" & selectedstadium & "\preview.bmp")
+                PicStad.Load((gdbpath & "stadiums\" & selectedstadium & "\preview.bmp").Replace("\", IO.Path.DirectorySeparatorChar))
             End If
         End If
         frmstadinfo.Enabled = True

@@ -62,9 +62,9 @@ Public Class frmstad
         ' preview.png is preferred over preview.bmp. If neither exists, the previous stadium's
         ' picture stays shown.
         If IO.File.Exists(gdbpath & "stadiums\" & stadliststr & "\preview.png") = True Then
-            PicStad.Load(gdbpath & "stadiums\" & stadliststr & "\preview.png")
+            PicStad.Load((gdbpath & "stadiums\" & stadliststr & "\preview.png").Replace("\", IO.Path.DirectorySeparatorChar))
         ElseIf IO.File.Exists(gdbpath & "stadiums\" & stadliststr & "\preview.bmp") = True Then
-            PicStad.Load(gdbpath & "stadiums\" & stadliststr & "\preview.bmp")
+            PicStad.Load((gdbpath & "stadiums\" & stadliststr & "\preview.bmp").Replace("\", IO.Path.DirectorySeparatorChar))
         End If
         If Form2.stadlist.ContainsKey(stadliststr) Then
             Dim si As Form2.stadinfo = CType(Form2.stadlist.Item(stadliststr), Form2.stadinfo)
@@ -157,7 +157,7 @@ Public Class frmstad
             Exit Sub
         End If
         ' RenameDirectory takes the new name alone, not a full path.
-        FileIO.FileSystem.RenameDirectory(gdbpath & "stadiums\" & sname, t)
+        FileIO.FileSystem.RenameDirectory((gdbpath & "stadiums\" & sname).Replace("\", IO.Path.DirectorySeparatorChar), t)
         For Each teamid As Integer In Form2.teamlist.GetKeyList
             If Form2.teamlist(teamid) = sname Then
                 backteamlist.Add(teamid, t)

@@ -69,6 +69,11 @@ Public Module Driver
         Game = Path.Combine(Path.GetTempPath(), "pgm-" & Guid.NewGuid().ToString("N"))
         My.Computer.FileSystem.CopyDirectory(Path.Combine(root, "stubs", "game"), Game)
         If prepare IsNot Nothing Then prepare()
+        StartProgramOnSameInstall()
+    End Sub
+
+    ''' <summary>Starts the program again, as a new process would, on the install it last used.</summary>
+    Public Sub StartProgramOnSameInstall()
         OnUI(Sub()
                  If Global.PGM.My.MyProject.Forms.m_Form2 IsNot Nothing Then Main.Dispose()
                  ' A new process starts with no game path.
@@ -103,7 +108,7 @@ Public Module Driver
 
     ''' <summary>Calls one of the program's private members, as its handler would.</summary>
     Public Function CallPrivate(ByVal target As Object, ByVal name As String, ByVal ParamArray args As Object()) As Object
-        Dim m As MethodInfo = target.GetType().GetMethod(name, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public)
+        Dim m As MethodInfo = target.GetType().GetMethod(name, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public, Nothing, args.Select(Function(a) a.GetType()).ToArray(), Nothing)
         Try
             Return m.Invoke(target, args)
         Catch ex As TargetInvocationException
@@ -111,6 +116,11 @@ Public Module Driver
             Return Nothing
         End Try
     End Function
+
+    ''' <summary>Raises a button's Click as a click does, whichever tab shows it.</summary>
+    Public Sub Press(ByVal button As Button)
+        CallPrivate(button, "OnClick", EventArgs.Empty)
+    End Sub
 
     Public Function Field(ByVal target As Object, ByVal name As String) As Object
         Dim t As Type = target.GetType()
@@ -140,32 +150,52 @@ Public Module Driver
             If Not f.Visible OrElse answered.Contains(f) Then Continue For
             answered.Add(f)
             AddHandler f.VisibleChanged, AddressOf Hidden
-            Select Case f.GetType().Name
-                Case "MessageBoxForm"
-                    Messages.Add(CStr(Field(f, "msgbox_text")))
-                    Dim texts As List(Of String) = f.Controls.OfType(Of Button)().Select(Function(b) b.Text).ToList()
-                    If Answers.Count > 0 AndAlso buttonWords.Contains(Answers.Peek()) Then
-                        Click(f, Answers.Dequeue())
-                    Else
-                        Click(f, If(texts.Contains("Yes"), "Yes", "OK"))
-                    End If
-                Case "DialogForm"
-                    Dim dialog As Object = f.GetType().GetFields(BindingFlags.Instance Or BindingFlags.NonPublic).Select(Function(x) x.GetValue(f)).OfType(Of CommonDialog)().First()
+            ' Answered from the message loop, not from this tick, so that a dialog the answer
+            ' opens is answered by a later tick.
+            Dim form As Form = f
+            f.BeginInvoke(New Action(Sub() Respond(form)))
+        Next
+    End Sub
+
+    Private Sub Respond(ByVal f As Form)
+        Select Case f.GetType().Name
+            Case "MessageBoxForm"
+                Messages.Add(CStr(Field(f, "msgbox_text")))
+                Dim texts As List(Of String) = f.Controls.OfType(Of Button)().Select(Function(b) b.Text).ToList()
+                If Answers.Count > 0 AndAlso buttonWords.Contains(Answers.Peek()) Then
+                    Click(f, Answers.Dequeue())
+                Else
+                    Click(f, If(texts.Contains("Yes"), "Yes", "OK"))
+                End If
+            Case "DialogForm"
+                Dim dialog As Object = f.GetType().GetFields(BindingFlags.Instance Or BindingFlags.NonPublic).Select(Function(x) x.GetValue(f)).OfType(Of CommonDialog)().First()
+                Dim answer As String = Answers.Dequeue()
+                If answer = "Cancel" Then
+                    Click(f, "Cancel")
+                ElseIf TypeOf dialog Is FolderBrowserDialog Then
+                    GetType(FolderBrowserDialog).GetField("selectedPath", BindingFlags.Instance Or BindingFlags.NonPublic).SetValue(dialog, answer)
+                    Click(f, "OK")
+                Else
+                    CType(Field(dialog, "fileNameComboBox"), ComboBox).Text = answer
+                    CType(Field(dialog, "openSaveButton"), Button).PerformClick()
+                End If
+            Case "splashgame"
+                CType(f, Global.PGM.splashgame).OK_Button.PerformClick()
+            Case Else
+                Dim box As TextBox = f.Controls.OfType(Of TextBox)().FirstOrDefault()
+                If Not f.GetType().FullName.StartsWith("PGM.") AndAlso box IsNot Nothing Then
+                    ' An InputBox: the next answer is the text typed.
                     Dim answer As String = Answers.Dequeue()
                     If answer = "Cancel" Then
                         Click(f, "Cancel")
                     Else
-                        CType(Field(dialog, "fileNameComboBox"), ComboBox).Text = answer
-                        CType(Field(dialog, "openSaveButton"), Button).PerformClick()
+                        box.Text = answer
+                        Click(f, "OK")
                     End If
-                Case "splashgame"
-                    CType(f, Global.PGM.splashgame).OK_Button.PerformClick()
-                Case Else
-                    If OnForm Is Nothing OrElse Not OnForm(f) Then
-                        answered.Remove(f)
-                        RemoveHandler f.VisibleChanged, AddressOf Hidden
-                    End If
-            End Select
-        Next
+                ElseIf OnForm Is Nothing OrElse Not OnForm(f) Then
+                    answered.Remove(f)
+                    RemoveHandler f.VisibleChanged, AddressOf Hidden
+                End If
+        End Select
     End Sub
 End Module
