@@ -159,7 +159,7 @@ Partial Public Class Form2
     Private Sub fill_cmbmdl()
         cmbbmdl.Items.Clear()
         For Each fil As String In Directory.GetFiles(gdbpath & "balls\mdl", "*.bin")
-            cmbbmdl.Items.Add(New namepath(fil.Replace(gdbpath & "balls\mdl\", ""), fil))
+            cmbbmdl.Items.Add(New namepath(relpath(fil, gdbpath & "balls\mdl\"), fil))
         Next
     End Sub
     Private Sub fill_cmbbtext()
@@ -172,12 +172,12 @@ Partial Public Class Form2
         Next
         ' Recursion comes first, so subfolder textures are listed before this folder's own files.
         ' Files under balls\mdl are never offered as textures.
-        If Not dir.ToString.StartsWith(gdbpath & "balls\mdl") Then
+        If Not relpath(dir, gdbpath & "balls\").StartsWith("mdl") Then
             For Each fil As String In Directory.GetFiles(dir)
                 If fso.GetExtensionName(fil) = "bmp" Or fso.GetExtensionName(fil) = "png" Then
                     ' The shown name is the path relative to balls\, matching the texture field of
                     ' map.txt.
-                    cmbbtext.Items.Add(New namepath(fil.Replace(gdbpath & "balls\", ""), fil))
+                    cmbbtext.Items.Add(New namepath(relpath(fil, gdbpath & "balls\"), fil))
                 End If
             Next
         End If
@@ -225,7 +225,7 @@ Partial Public Class Form2
         On Error Resume Next
         updateball()
         ' Errors from updateball or from loading the image are ignored here.
-        PictureBox2.Load(CType(cmbbtext.SelectedItem, namepath).path)
+        PictureBox2.Load(CType(cmbbtext.SelectedItem, namepath).path.Replace("\", IO.Path.DirectorySeparatorChar))
     End Sub
 
     Private Sub cmdaddnewball_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdaddnewball.Click
@@ -362,8 +362,8 @@ errhandle:
         For Each sd As String In Directory.GetDirectories(dir)
             ' The mdl folder is left out. Node keys are relative paths, and the node text is the
             ' relative path plus "\", which maptree matches against.
-            If sd <> gdbpath & "balls\mdl" Then
-                Dim tnode As TreeNode = parent.Nodes.Add(sd.Replace(gdbpath & "balls\", ""), sd.Replace(gdbpath & "balls\", "") & "\")
+            If relpath(sd, gdbpath & "balls\") <> "mdl" Then
+                Dim tnode As TreeNode = parent.Nodes.Add(relpath(sd, gdbpath & "balls\"), relpath(sd, gdbpath & "balls\") & "\")
                 fill_dtree(sd, tnode)
             End If
         Next
@@ -390,7 +390,7 @@ errhandle:
         ' This is the texture's folder relative to balls\ with a trailing "\". For example,
         ' texture "a\b.png" gives "a\", which is compared without case against the folder node
         ' text.
-        Dim path As String = FileIO.FileSystem.GetFileInfo(gdbpath & "balls\" & b.texture.ToLower).DirectoryName.Replace(gdbpath & "balls\", "") & "\"
+        Dim path As String = relpath(FileIO.FileSystem.GetFileInfo(gdbpath & "balls\" & b.texture.ToLower).DirectoryName, gdbpath & "balls\") & "\"
         If p.Text.ToLower = path.ToLower Then
             ' ImageIndex 1 marks a ball line. savetree writes only nodes marked this way, so
             ' folder nodes are never written as entries.

@@ -140,6 +140,16 @@ invalid:
         num(index) += System.IO.Directory.GetFiles(dir).Length
     End Sub
 
+    ''' <summary>
+    ''' The part of a path that lies below base, with "\" separators as map.txt holds it. Under Mono
+    ''' the system joins a folder and a name with "/" (base & "/textures/x.png") and full paths
+    ''' hold "/", so both sides are compared as Windows writes them; on Windows this is
+    ''' Replace(full, base, "").
+    ''' </summary>
+    Public Function relpath(ByVal full As String, ByVal base As String) As String
+        Return Replace(full.Replace("\/", "\").Replace("/", "\"), base.Replace("/", "\"), "")
+    End Function
+
     Public Function encode(ByVal str As String) As Object
         Dim Buffer As New Text.StringBuilder
         'àáâãäå

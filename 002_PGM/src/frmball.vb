@@ -5,7 +5,7 @@ Public Class frmball
         If lstfiles.SelectedIndex = -1 Then Exit Sub
         ' The path is stored relative to gdbpath & "balls\". For example, gdbpath &
         ' "balls\std\x.png" becomes "std\x.png".
-        sfile = CType(lstfiles.SelectedItem, Form2.namepath).path.Replace(gdbpath & "balls\", "")
+        sfile = relpath(CType(lstfiles.SelectedItem, Form2.namepath).path, gdbpath & "balls\")
         DialogResult = Windows.Forms.DialogResult.OK
         Close()
     End Sub
@@ -31,7 +31,7 @@ Public Class frmball
         Dim stexture As String = CType(Form2.cmbbtext.SelectedItem, Form2.namepath).path
         ' Relative to gdbpath, with a trailing "\", so it has the same form as the folder names
         ' built in fill_textfolders.
-        foldername = Replace(FileIO.FileSystem.GetFileInfo(stexture).DirectoryName, gdbpath, "") & "\"
+        foldername = relpath(FileIO.FileSystem.GetFileInfo(stexture).DirectoryName, gdbpath) & "\"
         textname = FileIO.FileSystem.GetFileInfo(stexture).Name
 
 
@@ -60,11 +60,11 @@ Public Class frmball
             tdir = dirs(i)
             fill_textfolders(tdir)
         Next
-        Dim rdir As String = dir.replace(gdbpath, "")
+        Dim rdir As String = relpath(dir, gdbpath)
         ' GetDirectories returns paths without a trailing "\", while the root is passed in with
         ' one.
         If Not rdir.EndsWith("\") Then rdir &= "\"
-        If Not dir.ToString.StartsWith(gdbpath & "balls\mdl") Then lstfolders.Items.Add(New Form2.namepath(rdir, dir))
+        If Not rdir.StartsWith("balls\mdl") Then lstfolders.Items.Add(New Form2.namepath(rdir, dir))
     End Sub
     Private Sub viewfiles()
         lstfiles.Items.Clear()
@@ -86,7 +86,7 @@ Public Class frmball
 
     Private Sub lstfolders_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lstfolders.SelectedIndexChanged
         ' The placeholder stays when the folder has no images.
-        PictureBox1.Load(My.Application.Info.DirectoryPath & "\bin\no_stad.gif")
+        PictureBox1.Load((My.Application.Info.DirectoryPath & "\bin\no_stad.gif").Replace("\", IO.Path.DirectorySeparatorChar))
         viewfiles()
 
     End Sub
@@ -98,7 +98,7 @@ Public Class frmball
 
     Private Sub lstfiles_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lstfiles.SelectedIndexChanged
         If lstfiles.SelectedIndex = -1 Then Exit Sub
-        PictureBox1.Load(CType(lstfiles.SelectedItem, Form2.namepath).path)
+        PictureBox1.Load(CType(lstfiles.SelectedItem, Form2.namepath).path.Replace("\", IO.Path.DirectorySeparatorChar))
     End Sub
 
     Private Sub newfolder()
@@ -151,7 +151,7 @@ err:
             If MsgBox(sfile & vbCrLf & "already exists!" & vbCrLf & "Overwrite it?", MsgBoxStyle.Critical + MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Overwrite?") = MsgBoxResult.No Then Exit Sub
         Else
             ' A new entry is added only for a new name. Overwriting keeps the existing entry.
-            Form2.cmbbtext.Items.Add(New Form2.namepath(sfile.Replace(gdbpath & "balls\", ""), sfile))
+            Form2.cmbbtext.Items.Add(New Form2.namepath(relpath(sfile, gdbpath & "balls\"), sfile))
         End If
 
         On Error GoTo err
@@ -221,7 +221,7 @@ err:    MsgBox("An error occurred" & vbCrLf & Err.Description.ToString & vbCrLf 
         Dim lb As ListBox = Form2.lstball
         Dim lb2 As New ListBox
         Dim cnt As Long = 0
-        Dim rfile As String = Replace(sfile, gdbpath & "balls\", "")
+        Dim rfile As String = relpath(sfile, gdbpath & "balls\")
         Dim p As String = ""
         MsgBox(rfile)
         For i As Long = 0 To lb.Items.Count - 1
