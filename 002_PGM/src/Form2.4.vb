@@ -183,10 +183,10 @@ Partial Public Class Form2
             File.Copy(gdbpath & "Faces\map.txt", My.Application.Info.DirectoryPath & "\Backup\map-faces.txt", True)
         End If
         If Not File.Exists(My.Application.Info.DirectoryPath & "\Backup\map-hair.txt") Then
-            File.Copy(gdbpath & "hair\map.txt", My.Application.Info.DirectoryPath & "\Backup\map-hair.txt", True)
+            File.Copy(gdbpath & "Hair\map.txt", My.Application.Info.DirectoryPath & "\Backup\map-hair.txt", True)
         End If
         If Not File.Exists(My.Application.Info.DirectoryPath & "\Backup\map-boots.txt") Then
-            File.Copy(gdbpath & "boots\map.txt", My.Application.Info.DirectoryPath & "\Backup\map-boots.txt", True)
+            File.Copy(gdbpath & "Boots\map.txt", My.Application.Info.DirectoryPath & "\Backup\map-boots.txt", True)
         End If
         If Not File.Exists(My.Application.Info.DirectoryPath & "\Backup\map-stadiums.txt") Then
             File.Copy(gdbpath & "stadiums\map.txt", My.Application.Info.DirectoryPath & "\Backup\map-stadiums.txt", True)

@@ -319,9 +319,9 @@ err:
         If Directory.Exists(gdbpath & "PGM_backups\") Then
             Dim S As String
             For Each S In Directory.GetDirectories(gdbpath & "PGM_backups\")
-                ' Windows paths ignore case, so both sides are lowered before comparing. This
+                ' Windows paths ignore case, so the folder's name is lowered before comparing. This
                 ' keeps the db backup folder out of the file-backup list.
-                If S.ToLower <> (gdbpath & "PGM_backups\db").ToLower Then lstfilesbk.Items.Add(New backupfolder("Backup made on " & Directory.GetCreationTime(S), S))
+                If IO.Path.GetFileName(S).ToLower <> "db" Then lstfilesbk.Items.Add(New backupfolder("Backup made on " & Directory.GetCreationTime(S), S))
             Next
         End If
         If lstfilesbk.Items.Count > 0 Then lstfilesbk.SelectedIndex = 0
@@ -445,7 +445,7 @@ err:
             ProgressBar1.Refresh()
             ' The original maps are taken from the backup folder beside the executable, one
             ' map-<folder>.txt file per target folder, and overwrite the current ones.
-            File.Copy(My.Application.Info.DirectoryPath & "\backup\map-" & targetfolder(i) & ".txt", gdbpath & targetfolder(i) & "\map.txt", True)
+            File.Copy(My.Application.Info.DirectoryPath & "\Backup\map-" & targetfolder(i).ToLower & ".txt", gdbpath & targetfolder(i) & "\map.txt", True)
         Next
         readallmap()
         viewplayer()
