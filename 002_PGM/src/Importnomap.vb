@@ -33,7 +33,7 @@ Public Class Importnomap
         'Traitez récursivement les fichiers de ce répertoire...
         For Each f As String In System.IO.Directory.GetFiles(dir, "*.png")
             'Maintenant, sauvegardez les infos du fichier dans les listes
-            lstfiles.Items.Add(New packfile(FileIO.FileSystem.GetFileInfo(f).Name, Replace(FileIO.FileSystem.GetFileInfo(f).FullName, packpath & "\", ""), f))
+            lstfiles.Items.Add(New packfile(FileIO.FileSystem.GetFileInfo(f).Name, relpath(FileIO.FileSystem.GetFileInfo(f).FullName, packpath & "\"), f))
         Next
     End Sub
 
@@ -55,7 +55,7 @@ Public Class Importnomap
                 cat = ""
                 ExtractFaceTexture(f, My.Application.Info.DirectoryPath & "\bin\temp.bmp")
                 If System.IO.File.Exists(My.Application.Info.DirectoryPath & "\bin\temp.bmp") = True Then
-                    bm = System.Drawing.Bitmap.FromFile("" & My.Application.Info.DirectoryPath & "\bin\temp.bmp")
+                    bm = System.Drawing.Bitmap.FromFile(("" & My.Application.Info.DirectoryPath & "\bin\temp.bmp").Replace("\", IO.Path.DirectorySeparatorChar))
                     ' A texture 128 pixels high counts as Faces; any other extracted height counts
                     ' as Hair.
                     If bm.Height = 128 Then
@@ -74,13 +74,13 @@ Public Class Importnomap
                 ' without a prompt. Only files with no texture (cat empty) reach the radio
                 ' options, and with rdignore they are dropped.
                 If targetfolder(index).ToLower = cat.ToLower Then
-                    lstfiles.Items.Add(New packfile(FileIO.FileSystem.GetFileInfo(f).Name, Replace(FileIO.FileSystem.GetFileInfo(f).FullName, packpath & "\", ""), f))
+                    lstfiles.Items.Add(New packfile(FileIO.FileSystem.GetFileInfo(f).Name, relpath(FileIO.FileSystem.GetFileInfo(f).FullName, packpath & "\"), f))
                 Else
                     If cat = "" Then
-                        If rdevery.Checked = True Then lstfiles.Items.Add(New packfile(FileIO.FileSystem.GetFileInfo(f).Name, Replace(FileIO.FileSystem.GetFileInfo(f).FullName, packpath & "\", ""), f))
+                        If rdevery.Checked = True Then lstfiles.Items.Add(New packfile(FileIO.FileSystem.GetFileInfo(f).Name, relpath(FileIO.FileSystem.GetFileInfo(f).FullName, packpath & "\"), f))
 
                         If rdprompt.Checked = True Then
-                            If MsgBox(f & vbCrLf & "does not seem to be a valid " & targetfolder(index) & " file" & vbCrLf & "Add it to list anyway?", MsgBoxStyle.Critical + MsgBoxStyle.YesNo + MsgBoxStyle.Question, "Invalid file") = MsgBoxResult.Yes Then lstfiles.Items.Add(New packfile(FileIO.FileSystem.GetFileInfo(f).Name, Replace(FileIO.FileSystem.GetFileInfo(f).FullName, packpath & "\", ""), f))
+                            If MsgBox(f & vbCrLf & "does not seem to be a valid " & targetfolder(index) & " file" & vbCrLf & "Add it to list anyway?", MsgBoxStyle.Critical + MsgBoxStyle.YesNo + MsgBoxStyle.Question, "Invalid file") = MsgBoxResult.Yes Then lstfiles.Items.Add(New packfile(FileIO.FileSystem.GetFileInfo(f).Name, relpath(FileIO.FileSystem.GetFileInfo(f).FullName, packpath & "\"), f))
                         End If
                     End If
 
@@ -182,19 +182,19 @@ Public Class Importnomap
     Private Sub lstfiles_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles lstfiles.SelectedIndexChanged
         ' The placeholder is loaded first, so the preview is reset even when nothing is selected
         ' or extraction fails.
-        PictureBox1.Load(My.Application.Info.DirectoryPath & "\bin\no_stad.gif")
+        PictureBox1.Load((My.Application.Info.DirectoryPath & "\bin\no_stad.gif").Replace("\", IO.Path.DirectorySeparatorChar))
         If lstfiles.SelectedIndex = -1 Then Exit Sub
         ' Selects the first player whose name matches the file path.
         lstplayers.SelectedIndex = getplayer(lstfiles.SelectedIndex, True)
 
         ' From here, a failing load or extraction leaves the placeholder without an error.
         On Error Resume Next
-        If index = 2 Then PictureBox1.Load(DirectCast(lstfiles.SelectedItem, packfile).path)
+        If index = 2 Then PictureBox1.Load(DirectCast(lstfiles.SelectedItem, packfile).path.Replace("\", IO.Path.DirectorySeparatorChar))
 
         If System.IO.File.Exists(My.Application.Info.DirectoryPath & "\bin\temp1.bmp") = True Then System.IO.File.Delete(My.Application.Info.DirectoryPath & "\bin\temp1.bmp")
         If index = 0 Or index = 1 Then
             ExtractFaceTexture(DirectCast(lstfiles.SelectedItem, packfile).path, My.Application.Info.DirectoryPath & "\bin\temp1.bmp")
-            If System.IO.File.Exists(My.Application.Info.DirectoryPath & "\bin\temp1.bmp") = True Then PictureBox1.Load(My.Application.Info.DirectoryPath & "\bin\temp1.bmp")
+            If System.IO.File.Exists(My.Application.Info.DirectoryPath & "\bin\temp1.bmp") = True Then PictureBox1.Load((My.Application.Info.DirectoryPath & "\bin\temp1.bmp").Replace("\", IO.Path.DirectorySeparatorChar))
         End If
     End Sub
 
@@ -335,7 +335,7 @@ fin: Return False
         lblpackpname.Text = ""
         lblpackfname.Text = ""
         lblmaptxt.Text = ""
-        PictureBox2.Load(My.Application.Info.DirectoryPath & "\bin\no_stad.gif")
+        PictureBox2.Load((My.Application.Info.DirectoryPath & "\bin\no_stad.gif").Replace("\", IO.Path.DirectorySeparatorChar))
         If lstplayers.SelectedIndex = -1 Then Exit Sub
         Dim pi As Form2.item = DirectCast(lstplayers.SelectedItem, Form2.item)
         lblpackpname.Text = pi.id & ", " & GetPlayerName(pi.id)
@@ -348,7 +348,7 @@ fin: Return False
                 lblmaptxt.Text = """" & DirectCast(lstmap(index).Items(i), Form2.item).name & """"
 
                 ExtractFaceTexture(gdbpath & targetfolder(index) & "\" & DirectCast(lstmap(index).Items(i), Form2.item).name, My.Application.Info.DirectoryPath & "\bin\temp2.bmp")
-                If System.IO.File.Exists(My.Application.Info.DirectoryPath & "\bin\temp2.bmp") = True Then PictureBox2.Load(My.Application.Info.DirectoryPath & "\bin\temp2.bmp")
+                If System.IO.File.Exists(My.Application.Info.DirectoryPath & "\bin\temp2.bmp") = True Then PictureBox2.Load((My.Application.Info.DirectoryPath & "\bin\temp2.bmp").Replace("\", IO.Path.DirectorySeparatorChar))
                 Exit For
             End If
         Next

@@ -83,7 +83,7 @@ Public Class importpack
         End If
         ' This leaves the subfolder part of the target path. For example, a target folder "skins"
         ' and the name "faces\p1.png" give "faces".
-        mname = Replace(FileIO.FileSystem.GetFileInfo(gdbpath & targetfolder(index) & "\" & CType(lstpack.Items(id), Form2.item).name).DirectoryName, gdbpath & targetfolder(index) & "\", "")
+        mname = relpath(FileIO.FileSystem.GetFileInfo(gdbpath & targetfolder(index) & "\" & CType(lstpack.Items(id), Form2.item).name).DirectoryName, gdbpath & targetfolder(index) & "\")
         ' File.Copy does not create folders, so the subfolder must exist first.
         MakeSureDirectoryPathExists(gdbpath & targetfolder(index) & "\" & mname & "\")
         If Not chkoverwritefiles.Checked Then
@@ -110,10 +110,10 @@ Public Class importpack
 
     Private Function isinsidefolder(ByVal basedir As String, ByVal fullname As String) As Boolean
         Try
-            ' The root gets exactly one trailing backslash, so a sibling folder whose name merely
+            ' The root gets exactly one trailing separator, so a sibling folder whose name merely
             ' starts with the same text does not count as inside. An empty basedir resolves to the
             ' current directory.
-            Dim root As String = System.IO.Path.GetFullPath(If(String.IsNullOrEmpty(basedir), ".", basedir)).TrimEnd("\"c, "/"c) & "\"
+            Dim root As String = System.IO.Path.GetFullPath(If(String.IsNullOrEmpty(basedir), ".", basedir)).TrimEnd("\"c, "/"c) & System.IO.Path.DirectorySeparatorChar
             ' GetFullPath resolves any "..\" segments, so a name that climbs out of the folder
             ' fails the prefix test.
             Dim target As String = System.IO.Path.GetFullPath(fullname)
