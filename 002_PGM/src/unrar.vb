@@ -39,9 +39,9 @@ Public Class unrar
     End Sub
 
     Private Function isintemp(ByVal name As String) As Boolean
-        ' The trailing backslash keeps a sibling folder such as "temp2" from passing the prefix
+        ' The trailing separator keeps a sibling folder such as "temp2" from passing the prefix
         ' test.
-        Dim basedir As String = System.IO.Path.GetFullPath(My.Application.Info.DirectoryPath & "\temp").TrimEnd("\"c) & "\"
+        Dim basedir As String = System.IO.Path.GetFullPath(My.Application.Info.DirectoryPath & "\temp").TrimEnd("\"c) & System.IO.Path.DirectorySeparatorChar
         Dim full As String
         Try
             full = System.IO.Path.GetFullPath(basedir & name)
@@ -56,9 +56,9 @@ Public Class unrar
     End Sub
 
     Private Function cleanuppath(ByVal mypath, ByVal fileextension) As Object
-        ' Keeps the path up to the end of the first match of the extension, lowercased; for
-        ' "a\face.bin" and ".bin" the match is at 7, so 7 + 4 - 1 = 10 characters are kept.
-        cleanuppath = mypath.ToString.ToLower.Substring(0, InStr(mypath, fileextension.ToString.ToLower, CompareMethod.Binary) + Len(fileextension) - 1)
+        ' Keeps the path up to the end of the first match of the extension; for "a\face.bin" and
+        ' ".bin" the match is at 7, so 7 + 4 - 1 = 10 characters are kept.
+        cleanuppath = mypath.ToString.Substring(0, InStr(mypath, fileextension.ToString.ToLower, CompareMethod.Binary) + Len(fileextension) - 1)
     End Function
 
     Private Sub UnRar1_RarFileChange(ByVal sender As System.Object, ByVal e As AxUnRarOCX.__UnRar_RarFileChangeEvent) Handles UnRar1.RarFileChange
@@ -108,7 +108,7 @@ Public Class unrar
         PictureBox1.Visible = False
         If index = 2 Then
             PictureBox1.Visible = True
-            PictureBox1.Load(DirectCast(lstfiles.SelectedItem, item).path)
+            PictureBox1.Load(DirectCast(lstfiles.SelectedItem, item).path.Replace("\", IO.Path.DirectorySeparatorChar))
             ftype = "Boots"
         End If
         ' The old preview is deleted first so a failed extraction cannot show the previous file.
@@ -116,10 +116,10 @@ Public Class unrar
         If index = 0 Or index = 1 Then
             ExtractFaceTexture(DirectCast(lstfiles.SelectedItem, item).path, My.Application.Info.DirectoryPath & "\bin\temp.bmp")
             If System.IO.File.Exists(My.Application.Info.DirectoryPath & "\bin\temp.bmp") = True Then
-                PictureBox1.Load(My.Application.Info.DirectoryPath & "\bin\temp.bmp")
-                ' With AutoSize on, a 130-pixel-high image is taken as a face texture; any other
-                ' height counts as hair.
-                If PictureBox1.Height = 130 Then
+                PictureBox1.Load((My.Application.Info.DirectoryPath & "\bin\temp.bmp").Replace("\", IO.Path.DirectorySeparatorChar))
+                ' A 128-pixel-high texture (130 with the border that AutoSize adds on Windows) is
+                ' taken as a face texture; any other height counts as hair.
+                If PictureBox1.Image.Height = 128 Then
                     ftype = "Faces"
                 Else
                     ftype = "Hair"

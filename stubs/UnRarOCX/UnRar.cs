@@ -22,7 +22,7 @@ namespace UnRarOCX.StandIn
             events = new EventConnectionPoint(this);
         }
 
-        /// <summary>Raises RarFileChange with each entry's name in NomFichier.</summary>
+        /// <summary>Raises RarFileChange with each entry's name in NomFichier, as RAR stores it (with "\").</summary>
         public void Lister(string fichier)
         {
             using (var archive = RarArchive.Open(fichier))
@@ -30,7 +30,7 @@ namespace UnRarOCX.StandIn
                 foreach (var entry in archive.Entries)
                 {
                     if (entry.IsDirectory) continue;
-                    var file = new RarFile { NomFichier = entry.Key };
+                    var file = new RarFile { NomFichier = entry.Key.Replace('/', '\\') };
                     foreach (var sink in events.Sinks) sink.RarFileChange(ref file);
                 }
             }
