@@ -22,13 +22,6 @@ Public Class BallsTests
         Return Main.lstball.Items.Cast(Of Object).Select(Function(x) x.ToString()).ToArray()
     End Function
 
-    Private Shared Function TextureManager(ByVal work As Action(Of Global.PGM.frmball)) As Func(Of Form, Boolean)
-        Return Function(f)
-                   If TypeOf f IsNot Global.PGM.frmball Then Return False
-                   work(CType(f, Global.PGM.frmball))
-                   Return True
-               End Function
-    End Function
 
     <Fact>
     Public Sub ChoosingABallShowsItsModelTextureAndPreview()
@@ -102,7 +95,7 @@ Public Class BallsTests
         End Using
         Dim folders As New List(Of String)
         OnUI(Sub()
-                 OnForm = TextureManager(Sub(m)
+                 OnForm = OnDialog(Of Global.PGM.frmball)(Sub(m)
                                              folders.AddRange(m.lstfolders.Items.Cast(Of Object).Select(Function(x) x.ToString()))
                                              Assert.Equal("fevernova.png", m.lstfiles.Text)
                                              Answers.Enqueue("retro")
@@ -125,7 +118,7 @@ Public Class BallsTests
     Public Sub DeletingATextureFolderDropsTheBallsThatUseIt()
         StartProgram(AddressOf TwoFolders)
         OnUI(Sub()
-                 OnForm = TextureManager(Sub(m)
+                 OnForm = OnDialog(Of Global.PGM.frmball)(Sub(m)
                                              m.lstfolders.SelectedIndex = m.lstfolders.FindStringExact("balls\classic\")
                                              Press(m.cmddelfolder)
                                              m.lstfolders.SelectedIndex = m.lstfolders.FindStringExact("balls\textures\")

@@ -117,6 +117,15 @@ Public Module Driver
         End Try
     End Function
 
+    ''' <summary>An OnForm answer that works on the forms of one type and leaves the others.</summary>
+    Public Function OnDialog(Of T As Form)(ByVal work As Action(Of T)) As Func(Of Form, Boolean)
+        Return Function(f)
+                   If TypeOf f IsNot T Then Return False
+                   work(CType(f, T))
+                   Return True
+               End Function
+    End Function
+
     ''' <summary>Raises a button's Click as a click does, whichever tab shows it.</summary>
     Public Sub Press(ByVal button As Button)
         CallPrivate(button, "OnClick", EventArgs.Empty)

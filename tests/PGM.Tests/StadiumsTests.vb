@@ -9,13 +9,6 @@ Public Class StadiumsTests
         Main.txtsearchteam.Text = name
     End Sub
 
-    Private Shared Function Manager(ByVal work As Action(Of Global.PGM.frmstad)) As Func(Of Form, Boolean)
-        Return Function(f)
-                   If TypeOf f IsNot Global.PGM.frmstad Then Return False
-                   work(CType(f, Global.PGM.frmstad))
-                   Return True
-               End Function
-    End Function
 
     <Fact>
     Public Sub ChoosingATeamShowsItsStadiumInfoAndPreview()
@@ -52,7 +45,7 @@ Public Class StadiumsTests
         Dim listed As New List(Of String)
         OnUI(Sub()
                  ChooseTeam("Chel")
-                 OnForm = Manager(Sub(m)
+                 OnForm = OnDialog(Of Global.PGM.frmstad)(Sub(m)
                                       listed.AddRange(m.lststad.Items.Cast(Of Object).Select(Function(x) x.ToString()))
                                       m.lststad.SelectedIndex = m.lststad.FindStringExact("Emirates")
                                       m.txtstadcity.Text = "Islington"
@@ -67,7 +60,7 @@ Public Class StadiumsTests
                  Assert.Equal("Emirates", Main.teamlist(65))
                  ChooseTeam("Ars")
                  Answers.Enqueue("Arsenal Stadium")
-                 OnForm = Manager(Sub(m)
+                 OnForm = OnDialog(Of Global.PGM.frmstad)(Sub(m)
                                       Assert.Equal("Highbury", m.lststad.Text)
                                       m.cmddel.PerformClick()
                                       m.Cancel_Button.PerformClick()
@@ -86,7 +79,7 @@ Public Class StadiumsTests
         StartProgram()
         OnUI(Sub()
                  ChooseTeam("Ars")
-                 OnForm = Manager(Sub(m)
+                 OnForm = OnDialog(Of Global.PGM.frmstad)(Sub(m)
                                       m.cmddelfolder.PerformClick()
                                       m.Cancel_Button.PerformClick()
                                   End Sub)
