@@ -196,8 +196,11 @@ Partial Public Class Form2
         ' Nothing is written back while viewball is filling the fields or while no texture is
         ' selected.
         If cmbbtext.SelectedIndex = -1 Or changeball Then Exit Sub
-        ' The entry is replaced with a new ball so that the list shows the new name.
-        lstball.Items(lstball.SelectedIndex) = New ball(txtbname.Text, CType(cmbbmdl.SelectedItem, namepath).name, CType(cmbbtext.SelectedItem, namepath).name)
+        ' The entry is replaced with a new ball so that the list shows the new name. It is selected
+        ' again, since a sorted list may move it (Mono does).
+        Dim b As New ball(txtbname.Text, CType(cmbbmdl.SelectedItem, namepath).name, CType(cmbbtext.SelectedItem, namepath).name)
+        lstball.Items(lstball.SelectedIndex) = b
+        lstball.SelectedItem = b
         enabletabsave(5)
     End Sub
 
@@ -263,7 +266,11 @@ Partial Public Class Form2
                     lstball.SelectedIndex = -1
                 End If
         End Select
+        Dim nextball As Object = lstball.SelectedItem
         lstball.Items.RemoveAt(nodeind)
+        ' The neighbour stays selected (Mono moves the selection on RemoveAt), and the fields show it.
+        lstball.SelectedItem = nextball
+        viewball()
         enabletabsave(5)
         lblnumballs.Text = lstball.Items.Count & " balls"
     End Sub

@@ -48,6 +48,16 @@ Public Class BallsTests
                  Dim b As Global.PGM.Form2.ball = CType(Main.lstball.SelectedItem, Global.PGM.Form2.ball)
                  Assert.Equal({"Fevernova II", "ball2.bin", "textures\fevernova.png"}, {b.name, b.model, b.texture})
                  Assert.Equal("Balls*", Main.tabballs.Text)
+                 ' A name that sorts before another ball keeps the renamed ball the one edited.
+                 Main.TextBox2.Text = "team"
+                 Main.txtbname.Text = "Azteca"
+                 CallPrivate(Main, "txtbname_KeyUp", Main.txtbname, New KeyEventArgs(Keys.A))
+                 Main.cmbbmdl.SelectedIndex = Main.cmbbmdl.FindStringExact("ball2.bin")
+                 b = CType(Main.lstball.SelectedItem, Global.PGM.Form2.ball)
+                 Assert.Equal({"Azteca", "ball2.bin", "textures\teamgeist.png"}, {b.name, b.model, b.texture})
+                 Assert.Equal({"Adidas Roteiro", "Azteca", "Fevernova II"}, Names())
+                 b = CType(Main.lstball.Items(2), Global.PGM.Form2.ball)
+                 Assert.Equal({"Fevernova II", "ball2.bin", "textures\fevernova.png"}, {b.name, b.model, b.texture})
              End Sub)
     End Sub
 
@@ -65,6 +75,13 @@ Public Class BallsTests
                  Press(Main.cmddelball)
                  Assert.Equal("Are you sure you want to delete New Ball 1?", Messages.Last())
                  Assert.Equal({"Fevernova", "New Ball"}, Names())
+                 ' Deleting the first ball selects the next one, and the fields show it.
+                 Press(Main.cmdaddnewball)
+                 Main.lstball.SelectedIndex = 0
+                 Press(Main.cmddelball)
+                 Assert.Equal({"New Ball", "New Ball"}, {Main.lstball.Text, Main.txtbname.Text})
+                 Press(Main.cmddelball)
+                 Assert.Equal({"New Ball 1", "New Ball 1"}, {Main.lstball.Text, Main.txtbname.Text})
              End Sub)
     End Sub
 
