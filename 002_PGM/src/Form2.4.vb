@@ -30,11 +30,16 @@ Partial Public Class Form2
         ' If the image file cannot be loaded, the error is swallowed and the button keeps its
         ' current image.
         On Error Resume Next
+        Dim old As Image = sender.Image
         sender.Image = Image.FromFile(My.Application.Info.DirectoryPath & "\bin\styles\hover.jpg")
+        ' The replaced image is released, so that its file is not held open.
+        If sender.Image IsNot old And old IsNot Nothing Then old.Dispose()
     End Sub
     Private Sub ButtonsMouseLeave(ByVal sender As Object, ByVal e As System.EventArgs)
         On Error Resume Next
+        Dim old As Image = sender.Image
         sender.Image = Image.FromFile(My.Application.Info.DirectoryPath & "\bin\styles\normal.jpg")
+        If sender.Image IsNot old And old IsNot Nothing Then old.Dispose()
     End Sub
     Private Sub addtabvents()
         For Each tabs As Control In tab.TabPages
@@ -80,6 +85,8 @@ Partial Public Class Form2
             pesdir = My.Computer.Registry.LocalMachine.OpenSubKey("SOFTWARE\KONAMIWEXU\WEXU\", False).GetValue("installdir") & "we2007.exe"
             ofdir = System.Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments).ToString + "\KONAMI\Winning Eleven Pro Evolution Soccer 2007\save\folder1\KONAMI-WIN32WEXUOPT"
         End If
+        ' From here on an error is reported, and loading goes on with the next step.
+        On Error GoTo loaderr
         ' Only PES6 asks for the game executable. For WE2007 pesdir stays as read from the
         ' registry.
         If game = "PES6" Then
@@ -194,7 +201,10 @@ Partial Public Class Form2
         If Not File.Exists(My.Application.Info.DirectoryPath & "\Backup\map-balls.txt") Then
             File.Copy(gdbpath & "balls\map.txt", My.Application.Info.DirectoryPath & "\Backup\map-balls.txt", True)
         End If
-
+        Exit Sub
+loaderr:
+        MsgBox("An error occurred while loading application" & vbCrLf & Err.Description, MsgBoxStyle.Critical, "Error Loading")
+        Resume Next
     End Sub
     Private Sub loadstadiums()
         Dim lc As Long = 0
@@ -319,7 +329,7 @@ Partial Public Class Form2
         myKey1 = myKey.CreateSubKey(".pgk")
         myKey1.SetValue("", "myNewExtention")
         mykey2 = myKey.CreateSubKey("myNewExtention\Shell\open\command")
-        mykey2.SetValue("", """" & My.Application.Info.DirectoryPath & """")
+        mykey2.SetValue("", """" & Application.ExecutablePath & """ ""%1""")
         Exit Sub
 ER:
         MsgBox("An error occurred while loading application" & vbCrLf & Err.Description, MsgBoxStyle.Critical, "Error Loading")

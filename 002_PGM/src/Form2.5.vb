@@ -109,6 +109,8 @@ Partial Public Class Form2
         If res = Windows.Forms.DialogResult.Cancel Then Exit Sub
         If Len(tobecopied) = 0 Then Exit Sub
 
+        ' Set before the player is read, so that an import with no player selected is reported.
+        On Error GoTo errormsg
         Dim xxx As Long
         xxx = CType(lstplayers.SelectedItem, item).id
 
@@ -121,7 +123,6 @@ Partial Public Class Form2
         ' <target folder>\<team>\<player name>.<ending>.
         If MsgBox("File will be saved as " & vbCrLf & gdbpath & targetfolder(index) & "\" & getplayerteamname(xxx) & "\" & GetPlayerName(xxx) & txtendings(index), MsgBoxStyle.Information + MsgBoxStyle.OkCancel, "Confirm import") = MsgBoxResult.Cancel Then Exit Sub
 
-        On Error GoTo errormsg
         If System.IO.Directory.Exists(gdbpath & targetfolder(index) & "\" & getplayerteamname(xxx).ToString.Trim & "\") = False Then System.IO.Directory.CreateDirectory(gdbpath & targetfolder(index) & "\" & getplayerteamname(xxx) & "\")
 
         Dim aar As String
@@ -310,6 +311,8 @@ errormsg:
     Private Sub cleanup1(ByVal index)
         Dim counter, counter1, i As Long
         Dim player As String
+        ' True while the folder is being rebuilt from the moved one, which then holds the originals.
+        Dim rebuilding As Boolean = False
 
         If MsgBox("This option will erase all files in " & targetfolder(index) & " folder not assigned to any player" & vbCrLf & vbCrLf & "Changes will be saved automatically when performing this operation" & vbCrLf & vbCrLf & "Continue?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Clean up " & targetfolder(index) & " files") = MsgBoxResult.No Then Exit Sub
         ' Save first, so lstmap and map.txt match what is on screen before any file is judged
@@ -324,6 +327,7 @@ errormsg:
         ' Move the whole folder aside, then rebuild it from map.txt and copy back only the files
         ' that map entries name. Anything left in the _tobedeleted folder is deleted with it.
         FileIO.FileSystem.RenameDirectory((gdbpath & targetfolder(index)).Replace("\", IO.Path.DirectorySeparatorChar), targetfolder(index) & "_tobedeleted")
+        rebuilding = True
         System.IO.Directory.CreateDirectory(gdbpath & targetfolder(index))
         File.Copy(gdbpath & targetfolder(index) & "_tobedeleted\map.txt", gdbpath & targetfolder(index) & "\map.txt")
         lblprogress.Text = "Cleaning up " & targetfolder(index) & " folder"
@@ -338,6 +342,7 @@ errormsg:
             MakeSureDirectoryPathExists(gdbpath & targetfolder(index) & "\" & player)
             If File.Exists(gdbpath & targetfolder(index) & "_tobedeleted\" & player) Then File.Copy(gdbpath & targetfolder(index) & "_tobedeleted\" & player, gdbpath & targetfolder(index) & "\" & player, True)
         Next
+        rebuilding = False
         lblprogress.Text = "Deleting temporary files"
         lblprogress.Refresh()
         ProgressBar1.Value = 100
@@ -351,9 +356,12 @@ errormsg:
         Exit Sub
 
 errorclean:
-        ' Try to rename the moved folder back to its own name. If that also fails, cleanup2
-        ' reports the files as lost.
+        ' Try to rename the moved folder back to its own name, after removing the part-built folder
+        ' that holds that name. If that also fails, cleanup2 reports the files as lost (GoTo -1 ends
+        ' the handling of the first error, so that the second one reaches cleanup2).
+        On Error GoTo -1
         On Error GoTo cleanup2
+        If rebuilding And System.IO.Directory.Exists(gdbpath & targetfolder(index)) Then System.IO.Directory.Delete(gdbpath & targetfolder(index), True)
         If System.IO.Directory.Exists(gdbpath & targetfolder(index) & "_tobedeleted\") Then FileIO.FileSystem.RenameDirectory((gdbpath & targetfolder(index) & "_tobedeleted").Replace("\", IO.Path.DirectorySeparatorChar), targetfolder(index))
         MsgBox("An error occurred with the " & targetfolder(index) & " folder" & vbCrLf & "Cleanup aborted", MsgBoxStyle.Critical, "An error occured")
         Exit Sub

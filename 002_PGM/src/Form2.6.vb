@@ -27,16 +27,17 @@ Partial Public Class Form2
             Dim newt As String = GetTeamName(newteam.tid).Trim
             Dim srcfile, destfile As String
             srcfile = gdbpath & targetfolder(index) & "\" & newteam.name
-            ' An entry already at <team>\<player><ext> is kept only if its file exists. An entry
-            ' whose path changes is always kept under the new path, and its file is copied only if
-            ' present.
+            ' An entry is kept only if its file exists, under <team>\<player><ext>. An entry whose
+            ' path changes is kept under the new path, with its file copied there.
             If newteam.name <> newt & "\" & GetPlayerName(newteam.id) & exten(index) Then
                 destfile = gdbpath & targetfolder(index) & "\" & newt & "\" & GetPlayerName(newteam.id) & exten(index)
                 MakeSureDirectoryPathExists(gdbpath & targetfolder(index) & "\" & newt & "\")
                 ' The file is copied, so the original stays at its old path. An existing file at
                 ' the target is overwritten.
-                If File.Exists(srcfile) Then File.Copy(srcfile, destfile, True)
-                lst.Items.Add(New item(newteam.id, newt & "\" & GetPlayerName(newteam.id) & exten(index), newteam.tid, newteam.t))
+                If File.Exists(srcfile) Then
+                    File.Copy(srcfile, destfile, True)
+                    lst.Items.Add(New item(newteam.id, newt & "\" & GetPlayerName(newteam.id) & exten(index), newteam.tid, newteam.t))
+                End If
             Else
                 If File.Exists(srcfile) Then lst.Items.Add(lstmap(index).Items(i))
             End If
@@ -101,14 +102,15 @@ Partial Public Class Form2
                         Next
                     End If
                 Next
-                fsostream.Close()
-                fsostream = Nothing
             End If
+            fsostream.Close()
+            fsostream = Nothing
         Next
         lblprogress.Text = "Saved"
         ProgressBar1.Value = 0
         Exit Sub
 err:
+        If fsostream IsNot Nothing Then fsostream.Close() : fsostream = Nothing
         MsgBox(targetfolder(q) & "\map.txt could not be saved" & vbCrLf & Err.Description + vbCrLf + "Save aborted", MsgBoxStyle.Critical, "Save aborted")
     End Sub
 #End Region
@@ -181,8 +183,9 @@ err:
     Private Sub findmap()
         If Len(txtsearchmap.Text) = 0 Then Exit Sub
         ' The search resumes after the last match. For example, a match at 10 with a 3-letter term
-        ' continues from 13. InStr is 1-based and returns 0 when nothing is found.
-        mapid = InStr(mapid + Len(txtsearchmap.Text), UCase(txtmapview.Text), UCase(txtsearchmap.Text))
+        ' continues from 13. InStr is 1-based and returns 0 when nothing is found, and the next
+        ' search then starts again from 1.
+        mapid = InStr(If(mapid = 0, 1, mapid + Len(txtsearchmap.Text)), UCase(txtmapview.Text), UCase(txtsearchmap.Text))
         If mapid > 0 Then txtmapview.SelectionStart = (mapid - 1)
         txtmapview.SelectionLength = Len(txtsearchmap.Text)
     End Sub
@@ -352,8 +355,11 @@ err:
         If lstfilesbk.SelectedIndex = -1 Then Exit Sub
         ProgressBar1.Value = 45
         Dim b As backupfolder = lstfilesbk.SelectedItem
-        If MsgBox("Are you sure you want to delete" & vbCrLf & b.name, MsgBoxStyle.YesNo + MsgBoxStyle.Question, "Confirm deletion") = MsgBoxResult.Yes Then Directory.Delete(b.path, True)
-        lblprogress.Text = "Backup """ & b.name & """ deleted"
+        If MsgBox("Are you sure you want to delete" & vbCrLf & b.name, MsgBoxStyle.YesNo + MsgBoxStyle.Question, "Confirm deletion") = MsgBoxResult.Yes Then
+            Directory.Delete(b.path, True)
+            lblprogress.Text = "Backup """ & b.name & """ deleted"
+        End If
+        ProgressBar1.Value = 0
         fill_lstfilesbk()
     End Sub
     Private Sub cmdrestore_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdrestore.Click
@@ -380,8 +386,12 @@ err:
         ProgressBar1.Value = 0
         Exit Sub
 err:
-        If Directory.Exists(gdbpath & targetfolder(i)) Then Directory.Delete(gdbpath & targetfolder(i), True)
-        Directory.Move(gdbpath & targetfolder(i) & "_oldtoberestored", gdbpath & targetfolder(i))
+        ' The folder is put back only from a saved copy (<folder>_oldtoberestored). Without one it
+        ' is left as the failed copy left it, and nothing is deleted.
+        If Directory.Exists(gdbpath & targetfolder(i) & "_oldtoberestored") Then
+            If Directory.Exists(gdbpath & targetfolder(i)) Then Directory.Delete(gdbpath & targetfolder(i), True)
+            Directory.Move(gdbpath & targetfolder(i) & "_oldtoberestored", gdbpath & targetfolder(i))
+        End If
         MsgBox("An error occured" & vbCrLf & " Restore failed", MsgBoxStyle.Critical, "Error Restore")
         'Restore old files
     End Sub
@@ -430,13 +440,15 @@ err:
         If lstdbbackup.SelectedIndex = -1 Then Exit Sub
         ProgressBar1.Value = 45
         Dim b As backupfolder = lstdbbackup.SelectedItem
-        If MsgBox("Are you sure you want to delete" & vbCrLf & b.name, MsgBoxStyle.YesNo + MsgBoxStyle.Question, "Confirm deletion") = MsgBoxResult.Yes Then Directory.Delete(b.path, True)
-        lblprogress.Text = "Backup """ & b.name & """ deleted"
+        If MsgBox("Are you sure you want to delete" & vbCrLf & b.name, MsgBoxStyle.YesNo + MsgBoxStyle.Question, "Confirm deletion") = MsgBoxResult.Yes Then
+            Directory.Delete(b.path, True)
+            lblprogress.Text = "Backup """ & b.name & """ deleted"
+        End If
         ProgressBar1.Value = 0
         fill_lstdbbackup()
     End Sub
     Private Sub cmdrestoreoriginal_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdrestoreoriginal.Click
-        If MsgBox("This will restore your original map.txt files for Faces,Hair,Boots,Stadiums and Balls", MsgBoxStyle.Question + MsgBoxStyle.Critical + MsgBoxStyle.OkCancel, "Restore") = MsgBoxResult.Cancel Then Exit Sub
+        If MsgBox("This will restore your original map.txt files for Faces,Hair,Boots,Stadiums and Balls", MsgBoxStyle.Question + MsgBoxStyle.OkCancel, "Restore") = MsgBoxResult.Cancel Then Exit Sub
         lblprogress.Text = "Restoring original map.txt"
         lblprogress.Refresh()
         For i = 0 To 4

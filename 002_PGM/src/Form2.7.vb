@@ -118,6 +118,8 @@ Partial Public Class Form2
         With OpenFileDialog1
             .InitialDirectory = txtof.Text
             .Title = "Select your PES6 OPTION FILE"
+            ' The option file has no extension, so a filter left by another dialog is cleared.
+            .Filter = ""
             .FileName = ""
             dr = .ShowDialog
             If Len(.FileName) > 0 Then
@@ -368,20 +370,22 @@ Partial Public Class Form2
                 linx = fsostream.ReadLine
 
                 ' Matching is by lowercase prefix, and a later matching line overwrites an earlier
-                ' one. For example "Capacity = 45000" gives name1 = "45000". A matching line
-                ' without "=" makes Split return one element, so index 1 throws.
-                If linx.ToLower.StartsWith("built") Then
+                ' one. For example "Capacity = 45000" gives name1 = "45000". A line without "="
+                ' is skipped.
+                If linx.ToLower.StartsWith("built") And InStr(linx, "=") > 0 Then
                     name0 = Trim(Split(linx, "=")(1))
                 End If
 
-                If linx.ToLower.StartsWith("capacity") Then
+                If linx.ToLower.StartsWith("capacity") And InStr(linx, "=") > 0 Then
                     name1 = Trim(Split(linx, "=")(1))
                 End If
 
-                If linx.ToLower.StartsWith("city") Then
+                If linx.ToLower.StartsWith("city") And InStr(linx, "=") > 0 Then
                     name2 = Trim(Split(linx, "=")(1))
                 End If
             Loop
+            fsostream.Close()
+            fsostream = Nothing
         End If
 
         'update list
@@ -515,6 +519,7 @@ Partial Public Class Form2
         ProgressBar1.Value = 0
         Exit Sub
 er:     MsgBox("Stadiums\map.txt could not be saved" & vbCrLf & Err.Description & vbCrLf & "Save aborted", MsgBoxStyle.Critical, "Save aborted")
+        If fsostream IsNot Nothing Then fsostream.Close() : fsostream = Nothing
 
 
     End Sub

@@ -185,17 +185,17 @@ Partial Public Class Form2
     Public Sub viewball()
         ' While changeball is True, updateball and the home ball handler ignore the change events
         ' raised by filling these fields.
-        changeball = True
         If lstball.SelectedIndex = -1 Then Exit Sub
+        changeball = True
         txtbname.Text = CType(lstball.SelectedItem, ball).name
         cmbbmdl.Text = CType(lstball.SelectedItem, ball).model
         cmbbtext.SelectedIndex = cmbbtext.FindStringExact(CType(lstball.SelectedItem, ball).texture)
         changeball = False
     End Sub
     Private Sub updateball()
-        ' Nothing is written back while viewball is filling the fields or while no texture is
-        ' selected.
-        If cmbbtext.SelectedIndex = -1 Or changeball Then Exit Sub
+        ' Nothing is written back while viewball is filling the fields or while no ball or no
+        ' texture is selected.
+        If cmbbtext.SelectedIndex = -1 Or lstball.SelectedIndex = -1 Or changeball Then Exit Sub
         ' The entry is replaced with a new ball so that the list shows the new name. It is selected
         ' again, since a sorted list may move it (Mono does).
         Dim b As New ball(txtbname.Text, CType(cmbbmdl.SelectedItem, namepath).name, CType(cmbbtext.SelectedItem, namepath).name)
@@ -334,8 +334,9 @@ errhandle:
             fsostream.WriteLine("# Last updated on " & Now() & vbCrLf)
             For Each bl As ball In lstball.Items
                 ' A "# X" header is written each time the first character changes. Letters are
-                ' grouped only as far as the list order keeps them together.
-                If currchar <> bl.name(0) Then
+                ' grouped only as far as the list order keeps them together. A ball with no name
+                ' gets no header.
+                If bl.name <> "" AndAlso currchar <> bl.name(0) Then
                     currchar = bl.name(0)
                     fsostream.WriteLine(vbCrLf & "# " & currchar)
                 End If
@@ -397,8 +398,9 @@ errhandle:
         ' This is the texture's folder relative to balls\ with a trailing "\". For example,
         ' texture "a\b.png" gives "a\", which is compared without case against the folder node
         ' text.
+        ' A texture with no folder lies in balls\ itself, so its line goes under the root node.
         Dim path As String = relpath(FileIO.FileSystem.GetFileInfo(gdbpath & "balls\" & b.texture.ToLower).DirectoryName, gdbpath & "balls\") & "\"
-        If p.Text.ToLower = path.ToLower Then
+        If p.Text.ToLower = path.ToLower Or (p.Level = 0 And b.texture.IndexOf("\") = -1) Then
             ' ImageIndex 1 marks a ball line. savetree writes only nodes marked this way, so
             ' folder nodes are never written as entries.
             p.Nodes.Add("", """" & b.name & """,""" & b.model & """,""" & b.texture & """", 1)

@@ -380,7 +380,7 @@ fin: Return False
             .ShowNewFolderButton = False
             .Description = "Choose your " & targetfolder(index) & " pack"
             result = .ShowDialog()
-            If Len(.SelectedPath) <> 0 Then
+            If result <> DialogResult.Cancel And Len(.SelectedPath) <> 0 Then
                 packpath = .SelectedPath
             End If
         End With

@@ -1,5 +1,5 @@
 Module common
-    Public Declare Function MakeSureDirectoryPathExists Lib "imagehlp.dll" (ByVal lpPath As String) As Long
+    Public Declare Function MakeSureDirectoryPathExists Lib "imagehlp.dll" (ByVal lpPath As String) As Integer
     Public num(2) As Long, lstmap(2) As ListBox, targetfolder(4) As String, pesdir As String, gdbpath As String, txt(2) As TextBox, lstteam(204) As ListBox, ofdir As String, saveneeded As Boolean
     Public teamlist As New SortedList()
     Public Const quotes As String = """"
@@ -169,7 +169,10 @@ invalid:
         Dim s As Char
         For i As Integer = 0 To str.Length - 1
             s = str(i)
-            If InStr(clano, s) > 0 Then
+            ' The lists above are comma-separated, so a comma is kept as it is.
+            If s = "," Then
+                Buffer.Append(s)
+            ElseIf InStr(clano, s) > 0 Then
                 Buffer.Append("a")
             ElseIf InStr(clane, s) > 0 Then
                 Buffer.Append("e")

@@ -85,6 +85,8 @@ Public Class frmball
     End Sub
 
     Private Sub lstfolders_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lstfolders.SelectedIndexChanged
+        ' Clearing the list for a refill leaves no folder to show.
+        If lstfolders.SelectedIndex = -1 Then Exit Sub
         ' The placeholder stays when the folder has no images.
         PictureBox1.Load((My.Application.Info.DirectoryPath & "\bin\no_stad.gif").Replace("\", IO.Path.DirectorySeparatorChar))
         viewfiles()
@@ -149,13 +151,13 @@ err:
         If IO.File.Exists(sfile) Then
 
             If MsgBox(sfile & vbCrLf & "already exists!" & vbCrLf & "Overwrite it?", MsgBoxStyle.Critical + MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Overwrite?") = MsgBoxResult.No Then Exit Sub
-        Else
-            ' A new entry is added only for a new name. Overwriting keeps the existing entry.
-            Form2.cmbbtext.Items.Add(New Form2.namepath(relpath(sfile, gdbpath & "balls\"), sfile))
         End If
 
         On Error GoTo err
         IO.File.Copy(filename, sfile, True)
+        ' A new entry is added, once the file is copied, only for a new name. Overwriting keeps the
+        ' existing entry.
+        If Form2.cmbbtext.FindStringExact(relpath(sfile, gdbpath & "balls\")) = -1 Then Form2.cmbbtext.Items.Add(New Form2.namepath(relpath(sfile, gdbpath & "balls\"), sfile))
         viewfiles()
 
         Exit Sub
@@ -238,6 +240,7 @@ err:    MsgBox("An error occurred" & vbCrLf & Err.Description.ToString & vbCrLf 
         If MsgBox(cnt & " entrie(s) in balls map.txt are associated with this file " & vbCrLf & sfile & vbCrLf & vbCrLf & "Deletion will also delete these related entries" & vbCrLf & "Continue with deletion?", MsgBoxStyle.Information + MsgBoxStyle.YesNo, "Confirm File Deletion") = MsgBoxResult.No Then Exit Sub
 
         ' lstball is rebuilt only after this call returns.
+        On Error GoTo err
         IO.File.Delete(sfile)
         lb.Items.Clear()
         For i As Long = 0 To lb2.Items.Count - 1
@@ -247,6 +250,8 @@ err:    MsgBox("An error occurred" & vbCrLf & Err.Description.ToString & vbCrLf 
         Form2.loadmap()
         Form2.viewball()
         viewfiles()
+        Exit Sub
+err:    MsgBox("An error occurred" & vbCrLf & Err.Description.ToString & vbCrLf & "Deletion failed", MsgBoxStyle.Critical, "Error")
     End Sub
 
 End Class

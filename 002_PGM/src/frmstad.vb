@@ -142,6 +142,7 @@ Public Class frmstad
         Form2.viewteam()
         Form2.savestad()
         Call loadstad()
+        lblstat.Text = "Stadium Deleted"
     End Sub
     Private Sub renamestad(ByVal sname)
         Dim t As String = InputBox("Enter new name", "Rename", sname)
@@ -178,6 +179,7 @@ Public Class frmstad
         Call loadstad()
         lststad.SelectedIndex = lststad.FindStringExact(t)
         If lststad.SelectedIndex = -1 Then If lststad.Items.Count > 0 Then lststad.SelectedIndex = 0
+        lblstat.Text = "Stadium Renamed"
     End Sub
     Private FSO As New Scripting.FileSystemObject, fsostream As Scripting.TextStream
 
@@ -185,7 +187,6 @@ Public Class frmstad
     Private Sub cmddelfolder_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmddelfolder.Click
         ' Requires a selected item, as do the rename, save and import handlers.
         deletestad(CType(lststad.SelectedItem, stad).name)
-        lblstat.Text = "Stadium Deleted"
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
@@ -209,8 +210,8 @@ Public Class frmstad
             If Len(.FileName) > 0 Then impath = .FileName
         End With
         If Len(impath) = 0 Then Exit Sub
-        ' Comparison is case-sensitive, so only a lowercase .png extension is copied.
-        If FileIO.FileSystem.GetFileInfo(impath).Extension = ".png" Then
+        ' The extension matches in any case, as the dialog's filter does.
+        If FileIO.FileSystem.GetFileInfo(impath).Extension.ToLower = ".png" Then
             IO.File.Copy(impath, gdbpath & "stadiums\" & CType(lststad.SelectedItem, stad).name & "\preview.png", True)
         End If
         Form2.viewteamstad()
@@ -220,7 +221,6 @@ Public Class frmstad
 
     Private Sub cmddel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmddel.Click
         renamestad(CType(lststad.SelectedItem, stad).name)
-        lblstat.Text = "Stadium Renamed"
     End Sub
 
     Private Sub txtsearch_TextChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtsearch.TextChanged

@@ -102,8 +102,9 @@ Public Class unrar
     End Sub
 
     Private Sub lstfiles_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lstfiles.SelectedIndexChanged
-        ' Errors are ignored, and ftype keeps its previous value when no preview loads.
+        ' Errors are ignored, and ftype stays "None" when no preview loads.
         On Error Resume Next
+        ftype = "None"
         PictureBox1.SizeMode = PictureBoxSizeMode.AutoSize
         PictureBox1.Visible = False
         If index = 2 Then

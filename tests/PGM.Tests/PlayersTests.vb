@@ -79,6 +79,13 @@ Public Class PlayersTests
                  Assert.Equal("Chelsea\John Terry.bin", Entry(0, 2).name)
                  Assert.Equal("Chelsea\John Terry.bin", Main.txtface.Text)
                  Assert.Equal("Players*", Main.tabplayer.Text)
+                 ' With no player to import for, the import reports its error.
+                 Main.cmbcat.SelectedIndex = 1
+                 Main.cmbteam.SelectedIndex = 2
+                 Assert.Equal(0, Main.lstplayers.Items.Count)
+                 Answers.Enqueue(source)
+                 Main.cmdface1.PerformClick()
+                 Assert.Equal("An error occured while importing file" & vbCrLf & "File not imported", Messages.Last())
              End Sub)
     End Sub
 

@@ -23,10 +23,15 @@ Public Class RecoveryTests
                  ' A db backup is not listed among the file backups.
                  Press(Main.cmdbackupdb)
                  Assert.Equal(1, Main.lstfilesbk.Items.Count)
+                 ' A copy that fails leaves the current folder in place.
+                 Directory.Delete(Path.Combine(backup, "balls"), True)
+                 Press(Main.cmdrestore)
+                 Assert.Equal("An error occured" & vbCrLf & " Restore failed", Messages.Last())
                  Press(Main.cmddelbackup)
                  Assert.Equal(0, Main.lstfilesbk.Items.Count)
              End Sub)
         Assert.True(File.Exists(Path.Combine(Gdb, "Faces", "Arsenal", "Ashley Cole.bin")))
+        Assert.True(File.Exists(Path.Combine(Gdb, "balls", "map.txt")))
         Assert.Empty(Backups())
     End Sub
 
@@ -86,6 +91,12 @@ Public Class RecoveryTests
                  Answers.Enqueue(packs)
                  Press(Main.cmdbootsset)
                  Main.chkorganiseball.Checked = True
+                 ' The option file dialog keeps no filter from the game exe dialog.
+                 Answers.Enqueue(Game & "/pes6.exe")
+                 Press(Main.cmdpesdir)
+                 Answers.Enqueue(Game & "/KONAMI-WIN32PES6OPT")
+                 Press(Main.cmdof)
+                 Assert.Equal("", Main.OpenFileDialog1.Filter)
                  Assert.Equal({packs, packs}, {Main.txtfacesdir.Text, Main.txtbootsdir.Text})
                  Assert.Equal("Settings*", Main.Tabsettings.Text)
                  Main.SaveToolStripMenuItem.PerformClick()

@@ -97,7 +97,7 @@ Public Class StadiumsTests
         For Each w As String In Weathers
             Directory.CreateDirectory(Path.Combine(complete, w))
         Next
-        File.WriteAllText(Path.Combine(complete, "info.txt"), "Built = 2001" & vbCrLf & "Capacity = 30000" & vbCrLf & "City = Leeds")
+        File.WriteAllText(Path.Combine(complete, "info.txt"), "Built = 2001" & vbCrLf & "Built for Leeds United" & vbCrLf & "Capacity = 30000" & vbCrLf & "City = Leeds")
         Dim incomplete As String = Path.Combine(Path.GetDirectoryName(complete), "Broken")
         Directory.CreateDirectory(Path.Combine(incomplete, "1_day_fine"))
         StartProgram()
@@ -123,6 +123,8 @@ Public Class StadiumsTests
         OnUI(Sub()
                  ChooseTeam("Chel")
                  Assert.Equal({"#None", "Fevernova"}, Main.cmbHomeBall.Items.Cast(Of Object).Select(Function(x) x.ToString()))
+                 ' A ball search that finds nothing leaves the home ball free to change.
+                 Main.TextBox2.Text = "zz"
                  Main.cmbHomeBall.SelectedIndex = 1
                  ChooseTeam("Ars")
                  Main.cmbHomeBall.SelectedIndex = 1

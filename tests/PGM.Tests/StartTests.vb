@@ -11,6 +11,8 @@ Public Class StartTests
                  Assert.Equal("Highbury", Main.teamlist(64))
                  Assert.True(Main.stadlist.ContainsKey("Highbury"))
                  Assert.Equal("Fevernova", Main.lstball.Items(0).ToString())
+                 ' A .pgk file opens the program itself, with the file as its argument.
+                 Assert.Equal("""" & Application.ExecutablePath & """ ""%1""", Microsoft.Win32.Registry.ClassesRoot.OpenSubKey("myNewExtention\Shell\open\command").GetValue(""))
              End Sub)
     End Sub
 End Class
