@@ -1,5 +1,0 @@
-Imports Scripting
-Partial Public Class Form2
-    Inherits System.Windows.Forms.Form
-
-End Class

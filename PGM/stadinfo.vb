@@ -1,4 +1,0 @@
-Partial Public Class Form2
-    Partial Public Class stadinfo
-    End Class
-End Class
