@@ -117,16 +117,16 @@ Partial Public Class Form2
         My.Settings.Save()
         ' Everything after this point, including the map lists, handlers and backups, runs only if
         ' the option file opens and, for PES6, both reads succeed.
-        If Not OF_Renamed.OpenOF(ofdir) Then
+        If Not OptionFile.OpenOF(ofdir) Then
             Exit Sub
         End If
         If game = "PES6" Then
-            If Not OF_Renamed.ReadNatTeams(pesdir) Then
+            If Not OptionFile.ReadNatTeams(pesdir) Then
                 Exit Sub
             End If
         End If
         If game = "PES6" Then
-            If Not OF_Renamed.ReadNationality(pesdir) Then
+            If Not OptionFile.ReadNationality(pesdir) Then
                 Exit Sub
             End If
         End If
@@ -426,7 +426,7 @@ ER:
                 ProgressBar1.Value = (pid / 4783) * 100
                 ProgressBar1.Refresh()
 
-                pname = OF_Renamed.GetPlayerName(pid)
+                pname = OptionFile.GetPlayerName(pid)
                 If pname <> "" Then
                     lstplayers.Items.Add(New item(pid, pname))
                 End If
@@ -437,7 +437,7 @@ ER:
                 SplashScreen.ProgressBar1.Value = (pid / 32952) * 100
                 ProgressBar1.Value = (pid / 32952) * 100
                 ProgressBar1.Refresh()
-                pname = OF_Renamed.GetPlayerName(pid)
+                pname = OptionFile.GetPlayerName(pid)
                 If pname <> "" Then
                     lstplayers.Items.Add(New item(pid, pname))
                 End If

@@ -219,7 +219,7 @@ Partial Public Class Form2
     End Sub
 
     Private Sub lstfaces_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles lstfaces.SelectedIndexChanged
-        MsgBox(OF_Renamed.GetTeamName(CType(lstfaces.SelectedItem, item).tid))
+        MsgBox(OptionFile.GetTeamName(CType(lstfaces.SelectedItem, item).tid))
     End Sub
 
     Private Sub cmbcatteam_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbcatteam.SelectedIndexChanged
@@ -243,7 +243,7 @@ Partial Public Class Form2
 
         lstteams.Items.Clear()
         For i As Long = s To e
-            lstteams.Items.Add(New item(i, OF_Renamed.GetTeamName(i)))
+            lstteams.Items.Add(New item(i, OptionFile.GetTeamName(i)))
         Next
         If lstteams.Items.Count > 0 Then
             lstteams.SelectedIndex = 0
@@ -500,7 +500,7 @@ Partial Public Class Form2
             If teamlist(i) <> "#None" Then
                 ' Each line has the form id,"folder", then a tab and "#" followed by the team
                 ' name.
-                fsostream.WriteLine(i & ",""" & teamlist(i) & """" & vbTab & "#" & OF_Renamed.GetTeamName(i))
+                fsostream.WriteLine(i & ",""" & teamlist(i) & """" & vbTab & "#" & OptionFile.GetTeamName(i))
             End If
         Next i
         fsostream.Close()
@@ -512,7 +512,7 @@ Partial Public Class Form2
         fsostream.WriteLine("# Last updated on " & Now() & vbCrLf)
         ' Unlike the stadium map, every home ball entry is written, with no "#None" filter.
         For Each ball As stad In lsthomeball.Items
-            fsostream.WriteLine(ball.id & ",""" & ball.fname & """" & vbTab & "#" & OF_Renamed.GetTeamName(ball.id))
+            fsostream.WriteLine(ball.id & ",""" & ball.fname & """" & vbTab & "#" & OptionFile.GetTeamName(ball.id))
         Next
         fsostream.Close()
         fsostream = Nothing

@@ -87,9 +87,9 @@ invalid:
         Dim ataloop, clooop As Object, lst As Object
         getplayerteamname = "Non-Affiliated"
         For ataloop = 57 To 203
-            lst = OF_Renamed.GetTeamPlayerList(ataloop)
+            lst = OptionFile.GetTeamPlayerList(ataloop)
             For clooop = 0 To 31
-                If lst(clooop) = id Then getplayerteamname = OF_Renamed.GetTeamName(ataloop) : Exit Function
+                If lst(clooop) = id Then getplayerteamname = OptionFile.GetTeamName(ataloop) : Exit Function
             Next
         Next
     End Function
@@ -107,7 +107,7 @@ invalid:
     Public Sub fill_lstteam()
         Dim t As Object
         For i As Long = 57 To 203
-            t = OF_Renamed.GetTeamPlayerList(i)
+            t = OptionFile.GetTeamPlayerList(i)
             For j As Long = 0 To 31
                 ' Zero or negative ids are skipped.
                 If t(j) > 0 Then
@@ -116,7 +116,7 @@ invalid:
             Next
         Next
         For i As Long = 0 To 56
-            t = OF_Renamed.GetTeamPlayerList(i)
+            t = OptionFile.GetTeamPlayerList(i)
             For j As Long = 0 To 31
                 If t(j) > 0 Then
                     If Not teamlist.ContainsKey(CLng(t(j))) Then teamlist.Add(CLng(t(j)), i)

@@ -47,8 +47,8 @@ Public Class frmSearch
             ProgressBar1.Refresh()
             ' The text matched is the slot number followed directly by the lowercased name, so a
             ' keyword can span both, e.g. "12s" matches slot 12 named Smith.
-            If InStr(common.encode((i & (OF_Renamed.GetPlayerName(i))).ToLower), common.encode(keyword.ToLower)) > 0 Then
-                lstsearch.Items.Add(New player(i, OF_Renamed.GetPlayerName(i), common.getplayerteamname(i)))
+            If InStr(common.encode((i & (OptionFile.GetPlayerName(i))).ToLower), common.encode(keyword.ToLower)) > 0 Then
+                lstsearch.Items.Add(New player(i, OptionFile.GetPlayerName(i), common.getplayerteamname(i)))
                 lstsearch.Refresh()
 
             End If
@@ -59,8 +59,8 @@ Public Class frmSearch
         For idx = 32768 To 32952
             ProgressBar1.Value = idx / 32952 * 100
             ProgressBar1.Refresh()
-            If InStr(common.encode((idx & (OF_Renamed.GetPlayerName(idx))).ToLower), common.encode(keyword.ToLower)) > 0 Then
-                lstsearch.Items.Add(New player(idx, OF_Renamed.GetPlayerName(idx), common.getplayerteamname(idx)))
+            If InStr(common.encode((idx & (OptionFile.GetPlayerName(idx))).ToLower), common.encode(keyword.ToLower)) > 0 Then
+                lstsearch.Items.Add(New player(idx, OptionFile.GetPlayerName(idx), common.getplayerteamname(idx)))
                 lstsearch.Refresh()
             End If
         Next

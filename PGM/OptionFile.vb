@@ -5,7 +5,7 @@ Imports System.Runtime.InteropServices
 Imports VB6 = Microsoft.VisualBasic.Compatibility.VB6
 
 
-Module OF_Renamed
+Module OptionFile
 #Region "imports from dll"
     Private Declare Function MultiByteToWideChar Lib "kernel32" _
                         (ByVal CodePage As Integer, _
