@@ -23,20 +23,20 @@ Partial Public Class Form2
         For i = 0 To lstmap(index).Items.Count - 1
             ' For example, with 50 entries, i = 24 gives 25 / 50 * 100 = 50.
             ProgressBar1.Value = ((i + 1) / (lstmap(index).Items.Count) * 100)
-            Dim newteam As item = lstmap(index).Items(i)
-            Dim newt As String = GetTeamName(newteam.tid).Trim
+            Dim entry As item = lstmap(index).Items(i)
+            Dim teamname As String = GetTeamName(entry.tid).Trim
             Dim srcfile, destfile As String
-            srcfile = gdbpath & targetfolder(index) & "\" & newteam.name
+            srcfile = gdbpath & targetfolder(index) & "\" & entry.name
             ' An entry is kept only if its file exists, under <team>\<player><ext>. An entry whose
             ' path changes is kept under the new path, with its file copied there.
-            If newteam.name <> newt & "\" & GetPlayerName(newteam.id) & exten(index) Then
-                destfile = gdbpath & targetfolder(index) & "\" & newt & "\" & GetPlayerName(newteam.id) & exten(index)
-                MakeSureDirectoryPathExists(gdbpath & targetfolder(index) & "\" & newt & "\")
+            If entry.name <> teamname & "\" & GetPlayerName(entry.id) & exten(index) Then
+                destfile = gdbpath & targetfolder(index) & "\" & teamname & "\" & GetPlayerName(entry.id) & exten(index)
+                MakeSureDirectoryPathExists(gdbpath & targetfolder(index) & "\" & teamname & "\")
                 ' The file is copied, so the original stays at its old path. An existing file at
                 ' the target is overwritten.
                 If File.Exists(srcfile) Then
                     File.Copy(srcfile, destfile, True)
-                    lst.Items.Add(New item(newteam.id, newt & "\" & GetPlayerName(newteam.id) & exten(index), newteam.tid, newteam.t))
+                    lst.Items.Add(New item(entry.id, teamname & "\" & GetPlayerName(entry.id) & exten(index), entry.tid, entry.t))
                 End If
             Else
                 If File.Exists(srcfile) Then lst.Items.Add(lstmap(index).Items(i))

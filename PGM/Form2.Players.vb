@@ -111,8 +111,8 @@ Partial Public Class Form2
 
         ' Set before the player is read, so that an import with no player selected is reported.
         On Error GoTo errormsg
-        Dim xxx As Long
-        xxx = CType(lstplayers.SelectedItem, item).id
+        Dim pid As Long
+        pid = CType(lstplayers.SelectedItem, item).id
 
         Dim txtendings(2) As String
         txtendings(0) = ".bin"
@@ -121,21 +121,21 @@ Partial Public Class Form2
 
         ' Face and hair files are always saved as .bin, even when the source is .str. The path is
         ' <target folder>\<team>\<player name>.<ending>.
-        If MsgBox("File will be saved as " & vbCrLf & gdbpath & targetfolder(index) & "\" & getplayerteamname(xxx) & "\" & GetPlayerName(xxx) & txtendings(index), MsgBoxStyle.Information + MsgBoxStyle.OkCancel, "Confirm import") = MsgBoxResult.Cancel Then Exit Sub
+        If MsgBox("File will be saved as " & vbCrLf & gdbpath & targetfolder(index) & "\" & getplayerteamname(pid) & "\" & GetPlayerName(pid) & txtendings(index), MsgBoxStyle.Information + MsgBoxStyle.OkCancel, "Confirm import") = MsgBoxResult.Cancel Then Exit Sub
 
-        If System.IO.Directory.Exists(gdbpath & targetfolder(index) & "\" & getplayerteamname(xxx).ToString.Trim & "\") = False Then System.IO.Directory.CreateDirectory(gdbpath & targetfolder(index) & "\" & getplayerteamname(xxx) & "\")
+        If System.IO.Directory.Exists(gdbpath & targetfolder(index) & "\" & getplayerteamname(pid).ToString.Trim & "\") = False Then System.IO.Directory.CreateDirectory(gdbpath & targetfolder(index) & "\" & getplayerteamname(pid) & "\")
 
-        Dim aar As String
-        aar = gdbpath & targetfolder(index) & "\" & getplayerteamname(xxx).ToString.Trim & "\" & GetPlayerName(xxx) & txtendings(index)
+        Dim destfile As String
+        destfile = gdbpath & targetfolder(index) & "\" & getplayerteamname(pid).ToString.Trim & "\" & GetPlayerName(pid) & txtendings(index)
 
 
         ' Overwrites any file the player already has in this folder.
-        File.Copy(tobecopied, aar, True)
+        File.Copy(tobecopied, destfile, True)
         ProgressBar1.Value = 100
         ' selection and the text box hold the path relative to the target folder, for example
         ' "<team>\<player>.bin".
-        selection(index) = getplayerteamname(xxx).ToString.Trim & "\" & GetPlayerName(xxx) & txtendings(index)
-        txt(index).Text = getplayerteamname(xxx).ToString.Trim & "\" & GetPlayerName(xxx) & txtendings(index)
+        selection(index) = getplayerteamname(pid).ToString.Trim & "\" & GetPlayerName(pid) & txtendings(index)
+        txt(index).Text = getplayerteamname(pid).ToString.Trim & "\" & GetPlayerName(pid) & txtendings(index)
 
         saveneeded = True
         updatemap(index)

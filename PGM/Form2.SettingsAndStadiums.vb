@@ -311,9 +311,9 @@ Partial Public Class Form2
     End Sub
 
     Private Sub importstad(ByVal dir)
-        Dim name0, name1, name2 As String
+        Dim built, capacity, city As String
         Dim dirlist(6) As String
-        Dim dirte(6) As Boolean
+        Dim dirfound(6) As Boolean
 
         dirlist(0) = "1_day_fine"
         dirlist(1) = "2_day_rain"
@@ -328,13 +328,13 @@ Partial Public Class Form2
                 ' The subfolder's own name is compared. All seven folders must exist, and extra
                 ' folders are ignored.
                 If IO.Path.GetFileName(dir2) = dirlist(i) Then
-                    dirte(i) = True
+                    dirfound(i) = True
                 End If
             Next
         Next
         Dim miss As String = ""
         For i As Long = 0 To 6
-            If dirte(i) = False Then
+            If dirfound(i) = False Then
                 miss &= dirlist(i) & vbCrLf
             End If
         Next
@@ -360,28 +360,28 @@ Partial Public Class Form2
         ' same name are replaced, and files only in the target remain.
         FileIO.FileSystem.CopyDirectory(dir, newdir2, True)
         ' These defaults are stored when info.txt is absent or lacks a key.
-        name0 = "0"
-        name1 = "0"
-        name2 = "None"
+        built = "0"
+        capacity = "0"
+        city = "None"
         If IO.File.Exists(dir & "\info.txt") = True Then
             fsostream = fso.OpenTextFile(dir & "\info.txt", Scripting.IOMode.ForReading)
-            Dim linx As String
+            Dim line As String
             Do While (fsostream.AtEndOfStream <> True)
-                linx = fsostream.ReadLine
+                line = fsostream.ReadLine
 
                 ' Matching is by lowercase prefix, and a later matching line overwrites an earlier
-                ' one. For example "Capacity = 45000" gives name1 = "45000". A line without "="
+                ' one. For example "Capacity = 45000" gives capacity = "45000". A line without "="
                 ' is skipped.
-                If linx.ToLower.StartsWith("built") And InStr(linx, "=") > 0 Then
-                    name0 = Trim(Split(linx, "=")(1))
+                If line.ToLower.StartsWith("built") And InStr(line, "=") > 0 Then
+                    built = Trim(Split(line, "=")(1))
                 End If
 
-                If linx.ToLower.StartsWith("capacity") And InStr(linx, "=") > 0 Then
-                    name1 = Trim(Split(linx, "=")(1))
+                If line.ToLower.StartsWith("capacity") And InStr(line, "=") > 0 Then
+                    capacity = Trim(Split(line, "=")(1))
                 End If
 
-                If linx.ToLower.StartsWith("city") And InStr(linx, "=") > 0 Then
-                    name2 = Trim(Split(linx, "=")(1))
+                If line.ToLower.StartsWith("city") And InStr(line, "=") > 0 Then
+                    city = Trim(Split(line, "=")(1))
                 End If
             Loop
             fsostream.Close()
@@ -390,9 +390,9 @@ Partial Public Class Form2
 
         'update list
         If stadlist.ContainsKey(Replace(newdir2, gdbpath & "stadiums\", "")) Then
-            stadlist(Replace(newdir2, gdbpath & "stadiums\", "")) = New stadinfo(name0, name1, name2)
+            stadlist(Replace(newdir2, gdbpath & "stadiums\", "")) = New stadinfo(built, capacity, city)
         Else
-            stadlist.Add(Replace(newdir2, gdbpath & "stadiums\", ""), New stadinfo(name0, name1, name2))
+            stadlist.Add(Replace(newdir2, gdbpath & "stadiums\", ""), New stadinfo(built, capacity, city))
         End If
         ' The stadlist key, selectedstadium and the teamlist value are all the entered name, which
         ' is also the folder name under stadiums.

@@ -3,44 +3,44 @@ Module common
     Public num(2) As Long, lstmap(2) As ListBox, targetfolder(4) As String, pesdir As String, gdbpath As String, txt(2) As TextBox, lstteam(204) As ListBox, ofdir As String, saveneeded As Boolean
     Public teamlist As New SortedList()
     Public Const quotes As String = """"
-    Public Function getnamemap(ByVal str_Renamed As Object) As Object
-        Dim value As Object = Split(str_Renamed, ",")
+    Public Function getnamemap(ByVal str As Object) As Object
+        Dim value As Object = Split(str, ",")
         If InStr(value(1), "#") Then
             value(1) = Split(value(1), "#")(0)
         End If
         getnamemap = Trim(Replace(Replace(value(1), """", ""), vbTab, ""))
     End Function
 
-    Public Function getballnamemap(ByVal str_Renamed As Object) As Object
+    Public Function getballnamemap(ByVal str As Object) As Object
         On Error GoTo invalid
         ' Fields are split on a closing quote plus comma, so commas inside quoted names stay
         ' intact. A bad line shows the message and returns Nothing.
-        Dim value As Object = Split(str_Renamed, """,")
+        Dim value As Object = Split(str, """,")
         getballnamemap = Trim(Replace(Replace(value(0), """", ""), vbTab, ""))
         Exit Function
 invalid:
-        MsgBox(str_Renamed & vbCrLf & "is an invalid... This entry will be ignored..Please correct it manually in your balls map.txt", MsgBoxStyle.Critical, "Invalid entry")
+        MsgBox(str & vbCrLf & "is an invalid... This entry will be ignored..Please correct it manually in your balls map.txt", MsgBoxStyle.Critical, "Invalid entry")
     End Function
 
-    Public Function getballmodelmap(ByVal str_Renamed As Object) As Object
+    Public Function getballmodelmap(ByVal str As Object) As Object
         On Error GoTo invalid
-        Dim value As Object = Split(str_Renamed, """,")
+        Dim value As Object = Split(str, """,")
         getballmodelmap = Trim(Replace(Replace(value(1), """", ""), vbTab, ""))
         Exit Function
 invalid:
-        MsgBox(str_Renamed & vbCrLf & "is an invalid... This entry will be ignored..Please correct it manually in your balls map.txt", MsgBoxStyle.Critical, "Invalid entry")
+        MsgBox(str & vbCrLf & "is an invalid... This entry will be ignored..Please correct it manually in your balls map.txt", MsgBoxStyle.Critical, "Invalid entry")
     End Function
 
-    Public Function getballtexturemap(ByVal str_Renamed As Object) As Object
+    Public Function getballtexturemap(ByVal str As Object) As Object
         On Error GoTo invalid
-        Dim value As Object = Split(str_Renamed, """,")
+        Dim value As Object = Split(str, """,")
         If InStr(value(2), "#") Then
             value(2) = Split(value(2), "#")(0)
         End If
         getballtexturemap = Trim(Replace(Replace(value(2), """", ""), vbTab, ""))
         Exit Function
 invalid:
-        MsgBox(str_Renamed & vbCrLf & "is an invalid... This entry will be ignored..Please correct it manually in your balls map.txt", MsgBoxStyle.Critical, "Invalid entry")
+        MsgBox(str & vbCrLf & "is an invalid... This entry will be ignored..Please correct it manually in your balls map.txt", MsgBoxStyle.Critical, "Invalid entry")
     End Function
 
     Public Function getstadnamemap(ByVal str As String) As Object
@@ -55,8 +55,8 @@ invalid:
             getstadnamemap = str
         End If
     End Function
-    Public Function getidmap(ByVal str_Renamed As Object) As Object
-        Dim value As Object = Split(str_Renamed, ",")
+    Public Function getidmap(ByVal str As Object) As Object
+        Dim value As Object = Split(str, ",")
         ' Int floors the value, so "12.7" gives 12 and "-1.5" gives -2.
         getidmap = Int(CDbl(Trim(value(0))))
     End Function
@@ -65,8 +65,8 @@ invalid:
     ''' Returns -1 unless the line has exactly three comma fields and the third, before any "#", is
     ''' numeric.
     ''' </summary>
-    Public Function gettmap(ByRef str_Renamed As Object) As Object
-        Dim value As Object = Split(str_Renamed, ",")
+    Public Function gettmap(ByRef str As Object) As Object
+        Dim value As Object = Split(str, ",")
         On Error GoTo invalid
         If UBound(value) = 2 Then
             If InStr(value(2), "#") Then
@@ -84,12 +84,12 @@ invalid:
     ''' Only teams 57 to 203 are searched, and the first team holding the id wins.
     ''' </summary>
     Public Function getplayerteamname(ByRef id) As Object
-        Dim ataloop, clooop As Object, lst As Object
+        Dim teamid, slot As Object, lst As Object
         getplayerteamname = "Non-Affiliated"
-        For ataloop = 57 To 203
-            lst = OptionFile.GetTeamPlayerList(ataloop)
-            For clooop = 0 To 31
-                If lst(clooop) = id Then getplayerteamname = OptionFile.GetTeamName(ataloop) : Exit Function
+        For teamid = 57 To 203
+            lst = OptionFile.GetTeamPlayerList(teamid)
+            For slot = 0 To 31
+                If lst(slot) = id Then getplayerteamname = OptionFile.GetTeamName(teamid) : Exit Function
             Next
         Next
     End Function
@@ -153,13 +153,13 @@ invalid:
     Public Function encode(ByVal str As String) As Object
         Dim Buffer As New Text.StringBuilder
         'àáâãäå
-        Dim clano = "À,Á,Â,Ã,Ä,Å,à,á,â,ã,ä,å"
+        Dim clana = "À,Á,Â,Ã,Ä,Å,à,á,â,ã,ä,å"
         'èéêë
         Dim clane = "È,É,Ê,Ë,è,é,ê,ë"
         'ìíîï
         Dim clani = "Ì,Í,Î,Ï,ì,í,î,ï"
         'òóôõöð
-        Dim clano_Renamed = "Ò,Ó,Ô,ò,ó,ô,õ,ö,ð,Õ,Ö"
+        Dim clano = "Ò,Ó,Ô,ò,ó,ô,õ,ö,ð,Õ,Ö"
         'ùúûü
         Dim clanu = "Ù,Ú,Û,Ü,ù,ú,û,ü"
         'ýÿ
@@ -172,13 +172,13 @@ invalid:
             ' The lists above are comma-separated, so a comma is kept as it is.
             If s = "," Then
                 Buffer.Append(s)
-            ElseIf InStr(clano, s) > 0 Then
+            ElseIf InStr(clana, s) > 0 Then
                 Buffer.Append("a")
             ElseIf InStr(clane, s) > 0 Then
                 Buffer.Append("e")
             ElseIf InStr(clani, s) > 0 Then
                 Buffer.Append("i")
-            ElseIf InStr(clano_Renamed, s) > 0 Then
+            ElseIf InStr(clano, s) > 0 Then
                 Buffer.Append("o")
             ElseIf InStr(clanu, s) > 0 Then
                 Buffer.Append("u")
