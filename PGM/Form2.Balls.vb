@@ -128,7 +128,6 @@ Partial Public Class Form2
         While Not rb.AtEndOfStream
             cu += 1
             splashscreen.ProgressBar1.Value = (cu / ttl) * 80
-            splashscreen.ProgressBar1.Value = (cu / ttl) * 80
             line = rb.ReadLine
             If InStr(line, ",") And Not line.StartsWith("#") Then
                 lstball.Items.Add(New ball(getballnamemap(line), getballmodelmap(line), getballtexturemap(line)))

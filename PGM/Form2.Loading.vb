@@ -80,10 +80,10 @@ Partial Public Class Form2
             pesdir = My.Computer.Registry.LocalMachine.OpenSubKey("SOFTWARE\KONAMIPES6\PES6\", False).GetValue("installdir") & "pes6.exe"
             ' A missing registry key throws here, and On Error Resume Next leaves pesdir
             ' unchanged, so the File.Exists check below decides whether to prompt.
-            ofdir = System.Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments).ToString + "\KONAMI\Pro Evolution Soccer 6\save\folder1\KONAMI-WIN32PES6OPT"
+            ofdir = System.Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments) + "\KONAMI\Pro Evolution Soccer 6\save\folder1\KONAMI-WIN32PES6OPT"
         Else
             pesdir = My.Computer.Registry.LocalMachine.OpenSubKey("SOFTWARE\KONAMIWEXU\WEXU\", False).GetValue("installdir") & "we2007.exe"
-            ofdir = System.Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments).ToString + "\KONAMI\Winning Eleven Pro Evolution Soccer 2007\save\folder1\KONAMI-WIN32WEXUOPT"
+            ofdir = System.Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments) + "\KONAMI\Winning Eleven Pro Evolution Soccer 2007\save\folder1\KONAMI-WIN32WEXUOPT"
         End If
         ' From here on an error is reported, and loading goes on with the next step.
         On Error GoTo loaderr
@@ -222,11 +222,8 @@ loaderr:
         dr = Nothing
         dr = fso.OpenTextFile(gdbpath & "stadiums\map.txt")
         teamlist.Clear()
-
-        teamlist.Clear()
         While Not dr.AtEndOfStream
             lc += 1
-            SplashScreen.ProgressBar1.Value = (lc / linecount) * 80
             SplashScreen.ProgressBar1.Value = (lc / linecount) * 80
             Dim line As String = dr.ReadLine()
             ' Only lines that contain a comma, do not start with "#" and begin with a digit are

@@ -36,7 +36,7 @@ Partial Public Class Form2
 
     Private Sub cmbteam_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbteam.SelectedIndexChanged
         Dim iteam As Long
-        Dim i, num As Long
+        Dim i As Long
         Dim plist
         lstplayers.Items.Clear()
         iteam = CType(cmbteam.SelectedItem, item).id
@@ -48,9 +48,7 @@ Partial Public Class Form2
                 If lstplayers.Items.Count > 0 Then lstplayers.SelectedIndex = 0
                 Exit Select
             Case Else
-                num = 31
                 If iteam = 205 Then
-                    num = 4783
                     plist = GetNonAffilatedList(4783)
                 Else
                     plist = GetTeamPlayerList(iteam)
@@ -387,8 +385,6 @@ cleanup2:
             ProgressBar1.Value = ((i + 1) / lstmap(index).Items.Count) * 100
             ProgressBar1.Refresh()
             player = CType(lstmap(index).Items.Item(i), item).name
-            Dim cid As Long
-            cid = CType(lstmap(index).Items.Item(i), item).id
 
 
             ' Entries whose file exists are kept, in their original order. Missing files are only

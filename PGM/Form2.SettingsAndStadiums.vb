@@ -478,13 +478,11 @@ Partial Public Class Form2
     Sub savestad()
 
         Dim rc As Long 'details record count
-        Dim cc As Object
         Dim c As Long
 
         ' An error in either file jumps to er, so the progress bar is not reset on that path.
         On Error GoTo er
         rc = teamlist.GetKeyList.Count
-        cc = rc
         c = 0
         Dim i As Integer
 
@@ -494,9 +492,9 @@ Partial Public Class Form2
         fsostream.WriteLine("# Last updated on " & Now() & vbCrLf)
         For Each i In teamlist.GetKeyList
             c += 1
-            ' When teamlist is empty the loop body never runs, so the division by cc = 0 is never
+            ' When teamlist is empty the loop body never runs, so the division by rc = 0 is never
             ' reached. With 50 teams, the 10th gives 10 / 50 * 100 = 20.
-            ProgressBar1.Value = c / cc * 100
+            ProgressBar1.Value = c / rc * 100
             If teamlist(i) <> "#None" Then
                 ' Each line has the form id,"folder", then a tab and "#" followed by the team
                 ' name.

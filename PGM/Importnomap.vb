@@ -55,7 +55,7 @@ Public Class Importnomap
                 cat = ""
                 ExtractFaceTexture(f, My.Application.Info.DirectoryPath & "\bin\temp.bmp")
                 If System.IO.File.Exists(My.Application.Info.DirectoryPath & "\bin\temp.bmp") = True Then
-                    bm = System.Drawing.Bitmap.FromFile(("" & My.Application.Info.DirectoryPath & "\bin\temp.bmp").Replace("\", IO.Path.DirectorySeparatorChar))
+                    bm = System.Drawing.Bitmap.FromFile((My.Application.Info.DirectoryPath & "\bin\temp.bmp").Replace("\", IO.Path.DirectorySeparatorChar))
                     ' A texture 128 pixels high counts as Faces; any other extracted height counts
                     ' as Hair.
                     If bm.Height = 128 Then
@@ -205,7 +205,7 @@ Public Class Importnomap
     ''' </summary>
     Private Function getplayer(ByVal id As Integer, ByVal first As Boolean)
         getplayer = -1
-        Dim i, tot, q As Integer
+        Dim i, tot As Integer
         Dim s1 As String
         Dim s2 As String
         tot = 0

@@ -122,7 +122,7 @@ Public Class frmball
         fill_lstfolders()
         Exit Sub
 err:
-        MsgBox("An error occurred " & vbCrLf & Err.Description.ToString & vbCrLf & "Folder creation aborted", MsgBoxStyle.Critical)
+        MsgBox("An error occurred " & vbCrLf & Err.Description & vbCrLf & "Folder creation aborted", MsgBoxStyle.Critical)
 
     End Sub
     Private Sub cmdnewfolder_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdnewfolder.Click
@@ -201,7 +201,7 @@ err:    MsgBox("An error occured while importing file" & vbCrLf & "File not impo
         Form2.viewball()
         fill_lstfolders()
         Exit Sub
-err:    MsgBox("An error occurred" & vbCrLf & Err.Description.ToString & vbCrLf & "Deletion failed", MsgBoxStyle.Critical, "Error")
+err:    MsgBox("An error occurred" & vbCrLf & Err.Description & vbCrLf & "Deletion failed", MsgBoxStyle.Critical, "Error")
     End Sub
     Private Sub cmddelfolder_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmddelfolder.Click
         ' The root's name is "balls\" as built by fill_textfolders. It is guarded here because
@@ -251,7 +251,7 @@ err:    MsgBox("An error occurred" & vbCrLf & Err.Description.ToString & vbCrLf 
         Form2.viewball()
         viewfiles()
         Exit Sub
-err:    MsgBox("An error occurred" & vbCrLf & Err.Description.ToString & vbCrLf & "Deletion failed", MsgBoxStyle.Critical, "Error")
+err:    MsgBox("An error occurred" & vbCrLf & Err.Description & vbCrLf & "Deletion failed", MsgBoxStyle.Critical, "Error")
     End Sub
 
 End Class

@@ -115,11 +115,9 @@ Public Class frmstad
         ' Pending stadium changes are saved before anything is removed, as the prompt says.
         Form2.savestad()
         Dim backteamlist As SortedList = New SortedList
-        Dim nt As Integer = -1
         Dim team As Integer = 0
         ' backteamlist keeps only teams whose stadium is not sname. team counts the rest.
         For Each teamid As Integer In Form2.teamlist.GetKeyList
-            nt += 1
             If Form2.teamlist(teamid) <> sname Then
                 backteamlist.Add(teamid, Form2.teamlist(teamid))
             Else

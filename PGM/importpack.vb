@@ -4,8 +4,7 @@ Public Class importpack
     Public index As Long
 
     Private Sub readmap(ByVal path As String, ByVal lst As ListBox)
-        Dim i As Long
-        Dim textline, a, b, c As String
+        Dim textline As String
         Dim tfile As Scripting.TextStream
         tfile = fso.OpenTextFile(path & "\map.txt", Scripting.IOMode.ForReading)
         lst.Items.Clear()

@@ -62,7 +62,7 @@ Public Class unrar
     End Function
 
     Private Sub UnRar1_RarFileChange(ByVal sender As System.Object, ByVal e As AxUnRarOCX.__UnRar_RarFileChangeEvent) Handles UnRar1.RarFileChange
-        If Not isintemp(CStr(e.fichierEnCours.NomFichier)) Then
+        If Not isintemp(e.fichierEnCours.NomFichier) Then
             entriesoutside = True
             Exit Sub
         End If
