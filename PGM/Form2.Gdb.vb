@@ -24,8 +24,7 @@ Partial Public Class Form2
                 kitserverfolder = .SelectedPath
             End With
         End If
-        ' Mode 1 is the Scripting Runtime's ForReading.
-        fsostream = fso.OpenTextFile(kitserverfolder & "\kload.cfg", 1)
+        fsostream = fso.OpenTextFile(kitserverfolder & "\kload.cfg", Scripting.IOMode.ForReading)
         Dim s As String
         Do Until fsostream.AtEndOfStream = True
             s = fsostream.ReadLine

@@ -193,8 +193,7 @@ err:
 
     Private Sub txtsearchmap_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtsearchmap.KeyPress
         Dim keyAscii As Short = Asc(e.KeyChar)
-        ' 13 is the Enter key.
-        If keyAscii = 13 Then findmap()
+        If keyAscii = Keys.Enter Then findmap()
     End Sub
     Private Sub txtsearchmap_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtsearchmap.TextChanged
         findmapfirst()
@@ -221,7 +220,7 @@ err:
     End Sub
     Private Sub txtsearch1_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtsearch1.KeyPress
         Dim keyAscii As Short = Asc(e.KeyChar)
-        If keyAscii = 13 Then search()
+        If keyAscii = Keys.Enter Then search()
     End Sub
 
     Private Sub txtsearch1_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtsearch1.LostFocus

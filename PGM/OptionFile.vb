@@ -55,7 +55,7 @@ Module OptionFile
     Function OpenOF(ByVal ofPath As String) As Boolean
         Dim f As New VB6.FixedLengthString(4096)
 
-        f.Value = New String(Chr(0), 4096)
+        f.Value = New String(ControlChars.NullChar, 4096)
         Mid(f.Value, 1, Len(ofPath)) = ofPath
 
         If cOpenOF(f.Value) = 0 Then
@@ -69,7 +69,7 @@ Module OptionFile
     Function ReadNatTeams(ByVal exePath As String) As Boolean
         Dim f As New VB6.FixedLengthString(4096)
 
-        f.Value = New String(Chr(0), 4096)
+        f.Value = New String(ControlChars.NullChar, 4096)
         Mid(f.Value, 1, Len(exePath)) = exePath
 
         If cReadNatTeams(f.Value) = 0 Then
@@ -83,7 +83,7 @@ Module OptionFile
     Function ReadNationality(ByVal exePath As String) As Boolean
         Dim f As New VB6.FixedLengthString(4096)
 
-        f.Value = New String(Chr(0), 4096)
+        f.Value = New String(ControlChars.NullChar, 4096)
         Mid(f.Value, 1, Len(exePath)) = exePath
         If cReadNationality(f.Value) = 0 Then
             ReadNationality = False
@@ -95,7 +95,7 @@ Module OptionFile
     ' ------------------- Players -----------------------------------------------
     Function GetPlayerName(ByVal PlayerID As Integer) As String
         Dim pName As New VB6.FixedLengthString(256)
-        pName.Value = New String(Chr(0), 256)
+        pName.Value = New String(ControlChars.NullChar, 256)
         If cGetPlayerName(PlayerID, pName.Value) = 0 Then
             GetPlayerName = ""
         ElseIf InStr(LCase(pName.Value), "<unused") Then
@@ -106,7 +106,7 @@ Module OptionFile
     End Function
     Function GetPlayerNationality(ByVal PlayerID As Integer) As String
         Dim pNat As New VB6.FixedLengthString(256)
-        pNat.Value = New String(Chr(0), 256)
+        pNat.Value = New String(ControlChars.NullChar, 256)
         If cGetPlayerNationality(PlayerID, pNat.Value) = 0 Then
             GetPlayerNationality = ""
         Else
@@ -122,7 +122,7 @@ Module OptionFile
         Else
             Dim tName As New VB6.FixedLengthString(256)
 
-            tName.Value = New String(Chr(0), 256)
+            tName.Value = New String(ControlChars.NullChar, 256)
             If cGetTeamName(TeamID, tName.Value) = 0 Then
                 GetTeamName = ""
             Else
@@ -142,7 +142,7 @@ Module OptionFile
     Private Function RemoveNullChars(ByVal s As String) As String
         Dim t As Short
 
-        t = InStr(s, Chr(0))
+        t = InStr(s, ControlChars.NullChar)
         If t = 0 Then
             RemoveNullChars = ""
         Else

@@ -110,7 +110,7 @@ Public Class frmstad
         sender.SelectionLength = Len(sender.Text)
     End Sub
     Private Sub deletestad(ByVal sname)
-        If MsgBox("Are you sure you want to delete " & Chr(34) & sname & Chr(34) & "?" & Chr(13) & Chr(10) & Chr(13) & Chr(10) & _
+        If MsgBox("Are you sure you want to delete " & quotes & sname & quotes & "?" & vbCrLf & vbCrLf & _
          "Changes made to stadiums will be made before deleting this stadium", vbYesNo + vbInformation, "Confirm Deletion") = MsgBoxResult.No Then Exit Sub
         ' Pending stadium changes are saved before anything is removed, as the prompt says.
         Form2.savestad()
@@ -125,7 +125,7 @@ Public Class frmstad
             End If
         Next
         If team > 0 Then
-            If MsgBox(team & " teams are associated with this stadium" & Chr(13) & Chr(10) & _
+            If MsgBox(team & " teams are associated with this stadium" & vbCrLf & _
                     "Proceed with deletion anyway?", vbYesNo + MsgBoxStyle.Critical + vbQuestion, "Confirm Deletion again") = MsgBoxResult.No Then Exit Sub
             ' Runs only when teams use sname. Those teams are dropped from teamlist, not given
             ' another stadium.
