@@ -1,6 +1,4 @@
-Imports System.Environment
 Imports System.IO
-Imports System.ComponentModel
 Partial Public Class Form2
     Inherits System.Windows.Forms.Form
 

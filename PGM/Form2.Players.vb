@@ -1,4 +1,3 @@
-Imports System.Globalization.CultureInfo
 Imports System.IO
 
 Partial Public Class Form2

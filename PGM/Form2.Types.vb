@@ -1,8 +1,3 @@
-Imports VB = Microsoft.VisualBasic
-Imports System
-Imports System.IO
-Imports Scripting
-
 Partial Public Class Form2
     Inherits System.Windows.Forms.Form
 

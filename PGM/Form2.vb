@@ -1,10 +1,3 @@
-#Region "Imports & Options"
-
-Imports VB = Microsoft.VisualBasic
-Imports Microsoft.VisualBasic.FileIO
-
-#End Region
-
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Public Class Form2
     Inherits System.Windows.Forms.Form

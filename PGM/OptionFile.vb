@@ -1,7 +1,3 @@
-Imports VB = Microsoft.VisualBasic
-Imports Microsoft.VisualBasic.CallType
-Imports Microsoft.VisualBasic.FileAttribute
-Imports System.Runtime.InteropServices
 Imports VB6 = Microsoft.VisualBasic.Compatibility.VB6
 
 
