@@ -108,8 +108,8 @@ End Class
 Partial Public Class Form2
     Private Sub readballmap()
         Dim cu As Long = 0, ttl As Long = 0
-        splashscreen.lblstatus.Text = "Loading Balls Entries"
-        splashscreen.lblstatus.Refresh()
+        SplashScreen.lblstatus.Text = "Loading Balls Entries"
+        SplashScreen.lblstatus.Refresh()
 
         Dim rb As Scripting.TextStream = fso.OpenTextFile(gdbpath & "balls\map.txt", , False)
         ' This first pass only counts lines, comments included, so that the second pass can scale
@@ -125,7 +125,7 @@ Partial Public Class Form2
         Dim line As String
         While Not rb.AtEndOfStream
             cu += 1
-            splashscreen.ProgressBar1.Value = (cu / ttl) * 80
+            SplashScreen.ProgressBar1.Value = (cu / ttl) * 80
             line = rb.ReadLine
             If InStr(line, ",") And Not line.StartsWith("#") Then
                 lstball.Items.Add(New ball(getballnamemap(line), getballmodelmap(line), getballtexturemap(line)))
@@ -133,8 +133,8 @@ Partial Public Class Form2
         End While
         rb.Close()
         rb = Nothing
-        splashscreen.ProgressBar1.Value = 100
-        splashscreen.ProgressBar2.Value = 90
+        SplashScreen.ProgressBar1.Value = 100
+        SplashScreen.ProgressBar2.Value = 90
         If lstball.Items.Count > 0 Then
             lstball.SelectedIndex = 0
             viewball()

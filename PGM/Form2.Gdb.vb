@@ -13,8 +13,8 @@ Partial Public Class Form2
         On Error Resume Next
         Dim pesDir As String = FileIO.FileSystem.GetFileInfo(common.pesdir).DirectoryName & "\"
         Dim kitserverfolder = pesDir & "kitserver"
-        ' From here on, any error jumps to Err9, which reports it and ends the program.
-        On Error GoTo Err9
+        ' From here on, any error jumps to kloaderr, which reports it and ends the program.
+        On Error GoTo kloaderr
 
         If Directory.Exists(kitserverfolder) = False Then
             MsgBox("Choose your kitserver folder", MsgBoxStyle.Exclamation, "Error")
@@ -60,7 +60,7 @@ Partial Public Class Form2
 
 ' This is also reached when a gdb.dir line has no "=", because index 1 of the split does not
 ' exist.
-Err9:
+kloaderr:
         MsgBox("Error reading kload.cfg", MsgBoxStyle.Critical, "Error!")
         End
     End Sub

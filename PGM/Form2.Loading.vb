@@ -41,7 +41,7 @@ Partial Public Class Form2
         sender.Image = Image.FromFile(My.Application.Info.DirectoryPath & "\bin\styles\normal.jpg")
         If sender.Image IsNot old And old IsNot Nothing Then old.Dispose()
     End Sub
-    Private Sub addtabvents()
+    Private Sub addtabevents()
         For Each tabs As Control In tab.TabPages
             AddHandler tabs.Enter, AddressOf tabEnter
             AddHandler tabs.Leave, AddressOf tabLeave
@@ -170,7 +170,7 @@ Partial Public Class Form2
         fill_lstdbbackup()
         fill_lstfilesbk()
         addbuttonevents()
-        addtabvents()
+        addtabevents()
         Call fill_lstteam()
         Call readallmap()
         Call loadballs()

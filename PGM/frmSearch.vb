@@ -69,7 +69,7 @@ Public Class frmSearch
 
     End Sub
 
-    Private Sub fmrSearch_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmSearch_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Timer1.Start()
     End Sub
 
