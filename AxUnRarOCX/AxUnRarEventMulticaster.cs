@@ -1,6 +1,4 @@
 using System.Runtime.InteropServices;
-using System.Windows.Forms;
-using System.Security.Permissions;
 
 namespace AxUnRarOCX 
 {
